@@ -1,0 +1,26 @@
+Imports DevExpress.Utils
+Imports DevExpress.LookAndFeel
+Imports DevExpress.Skins
+Imports DevExpress.UserSkins
+
+Public Class TigerProjectManager
+
+    <STAThread()> _
+    Public Shared Sub Main()
+        ' Skins are registered and enabled before any form exists, so frmMain opens themed.
+        OfficeSkins.Register()
+        BonusSkins.Register()
+        DevExpress.Skins.SkinManager.EnableFormSkins()
+        DevExpress.LookAndFeel.LookAndFeelHelper.ForceDefaultLookAndFeelChanged()
+        Application.EnableVisualStyles()
+        ' Must run before any window is created, or it throws.
+        Application.SetCompatibleTextRenderingDefault(False)
+        '----------------------------------------------------------------------------------
+        'Set the connectionstring here.
+        TigerPM.Data.HelperClasses.DbUtils.ActualConnectionString = TigerPM.Database.GetConnectionString()
+        '----------------------------------------------------------------------------------
+        Application.Run(New frmMain())
+    End Sub
+
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Chart binds to ProjectCollection1; bars span Projectstartdate to Projectcompletiondate.
+''' </summary>
+Public Class uiProjectGantChart
+
+End Class
