@@ -5,4 +5,4 @@ cd "$(dirname "$0")/.."
 dotnet build TigerPM.sln -nologo -v q || exit 1
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 x=""; [ -z "$DISPLAY" ] && x="xvfb-run -a"
-$x mono "$runner" tests/TigerPM.Tests/bin/Debug/net48/TigerPM.Tests.dll -parallel none -noappdomain
+$x mono "$runner" tests/TigerPM.Tests/bin/Debug/net48/TigerPM.Tests.dll -parallel none -noshadow

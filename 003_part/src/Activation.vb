@@ -1,5 +1,5 @@
 Imports System
-Imports AlneLio.Common.EntityClasses
+Imports AlneLio.Rebrander.Data.EntityClasses
 Imports AlneLio.Company.EntityClasses
 Imports System.IO.Ports
 Imports System.ComponentModel
@@ -13,7 +13,7 @@ Public Class Activation
   Private Customer As New CustomerEntity
   Private CustomerEmail As String
   Private XML As String
-  Private ActivationInfo As ActivateEntity
+  Private ActivationInfo As ActivationEntity
   Private CurrentModuleType As ModuleEntity.ModuleTypes
   Private ActivationSuccess As Boolean = False
   Private crypt As New Encrypt
@@ -21,8 +21,8 @@ Public Class Activation
   Public Shared Function StartPath() As String
     Return AppDomain.CurrentDomain.BaseDirectory
   End Function
-  Private Function GetActivationModule(ByVal modulename As String) As ActivateEntity
-    Dim xx As New ActivateEntity(modulename)
+  Private Function GetActivationModule(ByVal modulename As String) As ActivationEntity
+    Dim xx As New ActivationEntity(modulename)
     Try
       ActivationData.GetEntity(xx)
       Return xx
@@ -43,7 +43,7 @@ Public Class Activation
         Return ActivationSuccess
       Case DialogResult.Ignore    'Trial Period
         Dim num As Integer = 22
-        If crypt.Decrypt(ActivationInfo.ActivationTrialPeriod) <> "" Then num = Convert.ToInt32(crypt.Decrypt(ActivationInfo.ActivationTrialPeriod))
+        If crypt.Decrypt(ActivationInfo.Activationtp) <> "" Then num = Convert.ToInt32(crypt.Decrypt(ActivationInfo.Activationtp))
         If num = 0 Then
           XtraMessageBox.Show("Sorry but your trial period is over", "Trial Ended", _
          MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -52,7 +52,7 @@ Public Class Activation
           num = num - 1
           XtraMessageBox.Show("You have can use this software " & num.ToString & " more times before your Trial ends", "Trial Period", _
          MessageBoxButtons.OK, MessageBoxIcon.Information)
-          ActivationInfo.ActivationTrialPeriod = crypt.b(num.ToString)
+          ActivationInfo.Activationtp = crypt.b(num.ToString)
           ActivationData.SaveEntity(ActivationInfo)
           Return True
         End If
@@ -72,12 +72,12 @@ Public Class Activation
     CurrentModuleType = value
     ActivationInfo = GetActivationModule(ModuleEntity.GetModuleName(CurrentModuleType))
     If ActivationInfo.IsNew = True Then
-      ActivationInfo = New ActivateEntity(ModuleEntity.GetModuleName(CurrentModuleType))
+      ActivationInfo = New ActivationEntity(ModuleEntity.GetModuleName(CurrentModuleType))
     End If
-    Dim activationtype As String = crypt.Decrypt(ActivationInfo.ActivationType)
+    Dim activationtype As String = crypt.Decrypt(ActivationInfo.Activationt)
     Select Case activationtype
       Case "Monthly"
-        Dim nextpayment As DateTime = Convert.ToDateTime(crypt.Decrypt(ActivationInfo.ActivationEmail))
+        Dim nextpayment As DateTime = Convert.ToDateTime(crypt.Decrypt(ActivationInfo.Activatione))
         If DateTime.Today > nextpayment Then
           XtraMessageBox.Show("Your next monthly payment is due.  If you already made your payment please activate using the email address you used to purchase.", "Monthly Payment Due", _
       MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -87,10 +87,10 @@ Public Class Activation
       Case "Paid"
         Return True
       Case Else   'Trial or not set
-        Dim email As String = crypt.Decrypt(ActivationInfo.ActivationEmail)
+        Dim email As String = crypt.Decrypt(ActivationInfo.Activatione)
 
         If activationtype = "" Then
-          ActivationInfo.ActivationType = crypt.b("Trial")
+          ActivationInfo.Activationt = crypt.b("Trial")
         End If
 
         If email = "" Then
@@ -130,8 +130,8 @@ Public Class Activation
                 ActivationSuccess = False
                 Exit Sub
               End If
-              ActivationInfo.ActivationType = crypt.b("Paid")
-              ActivationInfo.ActivationEmail = crypt.b(CustomerEmail)
+              ActivationInfo.Activationt = crypt.b("Paid")
+              ActivationInfo.Activatione = crypt.b(CustomerEmail)
               [Module].InstallAmount -= 1
             Case "Monthly"
               If [Module].InstallAmount = 0 Then
@@ -140,15 +140,15 @@ Public Class Activation
                 ActivationSuccess = False
                 Exit Sub
               End If
-              ActivationInfo.ActivationType = crypt.b("Monthly")
-              ActivationInfo.ActivationEmail = crypt.b(Convert.ToString(DateAdd(DateInterval.Month, 1, [Module].NextPayment)))
+              ActivationInfo.Activationt = crypt.b("Monthly")
+              ActivationInfo.Activatione = crypt.b(Convert.ToString(DateAdd(DateInterval.Month, 1, [Module].NextPayment)))
               [Module].InstallAmount -= 1
             Case Else
               XtraMessageBox.Show("Account Error. Please Contact Customer Support", "Activation Error", _
    MessageBoxButtons.OK, MessageBoxIcon.Error)
               ActivationSuccess = True
           End Select
-          ActivationInfo.ActivationModule = crypt.b(ModuleEntity.GetActivationModule(CurrentModuleType))
+          ActivationInfo.Activationm = crypt.b(ModuleEntity.GetActivationModule(CurrentModuleType))
           [Module].LastInstallDate = DateTime.Now
           'Save Activation in Dat
           ActivationData.SaveEntity(ActivationInfo)

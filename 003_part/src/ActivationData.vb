@@ -35,6 +35,13 @@ Public Class ActivationData
 	Private Shared sqlCon As New FbConnectionStringBuilder()
 
 	''' <summary>
+	''' The adapters use the local activation database file
+	''' </summary>
+	Shared Sub New()
+		ConnectionType = DatabaseType.Local
+	End Sub
+
+	''' <summary>
 	''' Method to force all Firebird connections to close
 	''' </summary>
 	''' <returns>true</returns>
@@ -49,7 +56,7 @@ Public Class ActivationData
 	''' </summary>
 	Public Shared WriteOnly Property ConnectionType() As DatabaseType
 		Set(ByVal value As DatabaseType)
-			Connection = GetConnectionString()(CInt(value))
+			Connection = GetConnectionString()
 		End Set
 	End Property
 
@@ -110,10 +117,10 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     ''' <remarks>This is a modification of the Firebird 2.x script utility</remarks>
     Private Shared Function RunScript(ByVal SQL As TextReader) As Boolean
-        Dim cmdLine As String
+        Dim cmdLine As FbStatement
 
         ' Create FbScript object
-        Dim script As New FbScript(SQL)
+        Dim script As New FbScript(SQL.ReadToEnd())
 
         Try
             ' Parse script
@@ -123,7 +130,7 @@ Public Class ActivationData
                 Dim batch As New FbBatchExecution(con)
 
                 For Each cmdLine In script.Results
-                    batch.SqlStatements.Add(cmdLine)
+                    batch.Statements.Add(cmdLine)
                 Next
 
                 batch.Execute()
@@ -158,7 +165,7 @@ Public Class ActivationData
     ''' <remarks>Only used when saving company</remarks>
     Public Shared Function CommitUnitOfWork(ByVal Work As UnitOfWork2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Work.Commit(Adapter)
             End Using
@@ -228,7 +235,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function LoadCollection(ByVal entities As IEntityCollection2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Adapter.FetchEntityCollection(entities, Nothing)
                 Adapter.CloseConnection()
@@ -248,7 +255,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function LoadCollection(ByVal entities As IEntityCollection2, ByVal count As Integer) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Adapter.FetchEntityCollection(entities, Nothing, count, Nothing)
                 Adapter.CloseConnection()
@@ -268,7 +275,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function LoadCollection(ByVal entities As IEntityCollection2, ByVal Relation As IRelationPredicateBucket) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Adapter.FetchEntityCollection(entities, Relation)
                 Adapter.CloseConnection()
@@ -289,7 +296,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function LoadCollection(ByVal entities As IEntityCollection2, ByVal Relation As IRelationPredicateBucket, ByVal Prefetch As IPrefetchPath2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Adapter.FetchEntityCollection(entities, Relation, Prefetch)
                 Adapter.CloseConnection()
@@ -322,7 +329,7 @@ Public Class ActivationData
     ''' <remarks>When saving a company file, multiple enties are saved, Company and Fiscal Year are always saved successfully</remarks>
     Public Shared Function SaveUnitOfWork(ByVal uow As UnitOfWork2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 uow.Commit(Adapter, True)
                 Adapter.CloseConnection()
@@ -341,7 +348,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function SaveEntityCollection(ByVal Entities As IEntityCollection2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Return Adapter.SaveEntityCollection(Entities, True, True) <> 0
             End Using
@@ -371,7 +378,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function DeleteEntityCollection(ByVal Entities As IEntityCollection2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Adapter.DeleteEntityCollection(Entities)
                 Adapter.CloseConnection()
@@ -403,7 +410,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function SaveSingleEntity(ByVal Entity As IEntity2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Return Adapter.SaveEntity(Entity, True, True)
             End Using
@@ -433,7 +440,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function DeleteSingleEntity(ByVal Entity As IEntity2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Return Adapter.DeleteEntity(Entity)
             End Using
@@ -478,7 +485,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function LoadSingleEntity(ByVal Entity As IEntity2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Adapter.FetchEntity(Entity)
                 Adapter.CloseConnection()
@@ -498,7 +505,7 @@ Public Class ActivationData
     ''' <returns>True or False</returns>
     Private Shared Function LoadSingleEntity(ByVal Entity As IEntity2, ByVal Prefetch As IPrefetchPath2) As [Boolean]
         Try
-            Using Adapter As New AlneLio.Common.DatabaseSpecific.DataAccessAdapter()
+            Using Adapter As New AlneLio.Rebrander.Data.DatabaseSpecific.DataAccessAdapter()
                 Adapter.ConnectionString = Connection
                 Adapter.FetchEntity(Entity, Prefetch)
                 Adapter.CloseConnection()

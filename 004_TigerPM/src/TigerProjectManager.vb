@@ -17,8 +17,10 @@ Public Class TigerProjectManager
         Application.SetCompatibleTextRenderingDefault(False)
         '----------------------------------------------------------------------------------
         'Set the connectionstring here.
-        TigerPM.Data.HelperClasses.DbUtils.ActualConnectionString = TigerPM.Database.GetConnectionString()
+        TigerPM.Data.HelperClasses.DbUtils.ActualConnectionString = TigerPM.Data.Database.GetConnectionString()
         '----------------------------------------------------------------------------------
+        'The program ends unless the activation check passes.
+        If Not New Activation().CheckActivationStatus(AlneLio.Company.EntityClasses.ModuleEntity.ModuleTypes.TigerPM) Then Exit Sub
         Application.Run(New frmMain())
     End Sub
 

@@ -114,8 +114,8 @@ Public Class dlgProject
     End Sub
 
     Private Sub itmNew_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmNew.ItemClick
-        ' The current project goes to the caller. This dialog is not reset.
-        If New_Clicked Is Nothing = False Then New_Clicked.Invoke(Project)
+        ' The handler gets a fresh, unsaved project. This dialog is not reset.
+        If New_Clicked Is Nothing = False Then New_Clicked.Invoke(New Data.EntityClasses.ProjectEntity)
     End Sub
 
     Private Sub itmRefresh_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmRefresh.ItemClick

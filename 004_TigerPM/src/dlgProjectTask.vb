@@ -130,8 +130,8 @@ Public Class dlgProjectTask
     Private Sub itmNew_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmNew.ItemClick
 
         If Not New_Clicked Is Nothing Then
-            ' The handler gets a fresh, unsaved entity. This dialog keeps editing its own task.
-            New_Clicked.Invoke(New Data.EntityClasses.ProjecttaskEntity)
+            ' The handler gets a fresh, unsaved task of the same project. This dialog keeps editing its own task.
+            New_Clicked.Invoke(New Data.EntityClasses.ProjecttaskEntity With {.Projectid = task.Projectid})
         End If
 
     End Sub

@@ -82,6 +82,7 @@ Partial Class frmMain
         Me.ApplicationMenu1.ItemLinks.Add(Me.itmProjects)
         Me.ApplicationMenu1.ItemLinks.Add(Me.itmProjectTasks)
         Me.ApplicationMenu1.ItemLinks.Add(Me.itmPrint, True)
+        Me.ApplicationMenu1.ItemLinks.Add(Me.itmPrintPreview)
         Me.ApplicationMenu1.ItemLinks.Add(Me.itmClose, True)
         Me.ApplicationMenu1.Name = "ApplicationMenu1"
         Me.ApplicationMenu1.Ribbon = Me.RibbonControl
