@@ -129,8 +129,8 @@ Public Class Database
     End Sub
 
     Private Shared Function RunScript(ByVal SQL As TextReader) As Boolean
-        Dim s As String
-        Dim script As FbScript = New FbScript(SQL)
+        Dim s As FbStatement
+        Dim script As FbScript = New FbScript(SQL.ReadToEnd())
         Try
 
             ' Parse splits the script into individual statements, which are then executed in
@@ -141,7 +141,7 @@ Public Class Database
                 Dim batch As FbBatchExecution = New FbBatchExecution(c)
 
                 For Each s In script.Results
-                    batch.SqlStatements.Add(s)
+                    batch.Statements.Add(s)
                 Next
 
                 batch.Execute()

@@ -1,0 +1,498 @@
+' Stand-in for TX Text Control's TXTextControl.TextControl: a text editor over a RichTextBox. Page view,
+' headers and footers, fields, tables, images, text frames and links are plain objects (Parts.vb), shown
+' as plain text in the editor and as one-line strips above and below it; PDF is written with PDFsharp.
+Imports PdfSharp.Drawing
+Imports PdfSharp.Fonts
+Imports PdfSharp.Pdf
+
+Namespace TXTextControl
+
+    Public Enum StringStreamType
+        RichTextFormat
+        PlainText
+    End Enum
+
+    Public Enum BinaryStreamType
+        RichTextFormat
+    End Enum
+
+    Public Enum StreamType
+        RichTextFormat
+        PlainText
+        AdobePDF
+    End Enum
+
+    Public Enum ViewMode
+        NormalView
+        PageView
+    End Enum
+
+    Public Enum FontUnderlineStyle
+        None
+        [Single]
+        WordUnderline
+    End Enum
+
+    Public Enum ListType
+        None
+        Bullets
+        [Decimal]
+    End Enum
+
+    <Flags()> Public Enum FindOptions
+        None = 0
+        WholeWord = 2
+        MatchCase = 4
+    End Enum
+
+    Public Class TextControl
+        Inherits Panel
+
+        Friend Const LinesPerPage As Integer = 50
+        Friend ReadOnly Box As New RichTextBox With {.Dock = DockStyle.Fill, .BorderStyle = BorderStyle.None, .HideSelection = False}
+        Friend Active As HeaderFooter
+        Private mViewMode As ViewMode = ViewMode.NormalView
+        Private mZoom As Integer = 100
+        Private shownPage As Integer = 1
+        Private printPages As List(Of List(Of String))
+        Private printPage As Integer
+        Private WithEvents PrintDoc As New Printing.PrintDocument
+
+        Public Event Changed As EventHandler
+        Public Event DocumentLinkClicked(ByVal sender As Object, ByVal e As DocumentLinkEventArgs)
+
+        Public ReadOnly Property Selection As Selection
+        Public ReadOnly Property HeadersAndFooters As HeaderFooterCollection
+        Public ReadOnly Property Tables As TableCollection
+        Public ReadOnly Property Images As PartCollection(Of Image)
+        Public ReadOnly Property TextFrames As PartCollection(Of TextFrame)
+        Public ReadOnly Property HypertextLinks As PartCollection(Of HypertextLink)
+        Public ReadOnly Property DocumentLinks As PartCollection(Of DocumentLink)
+        Public ReadOnly Property DocumentTargets As PartCollection(Of DocumentTarget)
+        Public Property RulerBar As RulerBar
+        Public Property VerticalRulerBar As RulerBar
+        Public Property StatusBar As StatusBar
+
+        Public Sub New()
+            Dim main As New Host(Me, Box)
+            Controls.Add(Box)
+            Selection = New Selection(Box)
+            Tables = New TableCollection(main)
+            Images = New PartCollection(Of Image)(main)
+            TextFrames = New PartCollection(Of TextFrame)(main)
+            HypertextLinks = New PartCollection(Of HypertextLink)(main)
+            DocumentLinks = New PartCollection(Of DocumentLink)(main)
+            DocumentTargets = New PartCollection(Of DocumentTarget)(main)
+            HeadersAndFooters = New HeaderFooterCollection(Me)
+            AddHandler Box.TextChanged, Sub()
+                                            RaiseEvent Changed(Me, EventArgs.Empty)
+                                            UpdateStrips()
+                                        End Sub
+            AddHandler Box.SelectionChanged, Sub() UpdateStrips()
+            AddHandler Box.MouseUp, AddressOf LinkClick
+        End Sub
+
+        Public Overrides Property Text As String
+            Get
+                Return If(Box Is Nothing, "", Box.Text)
+            End Get
+            Set(ByVal value As String)
+                If Box IsNot Nothing Then Box.Text = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnGotFocus(ByVal e As EventArgs)
+            MyBase.OnGotFocus(e)
+            Box.Focus()
+        End Sub
+
+#Region "Load and save"
+        Public Sub Load(ByVal text As String, ByVal type As StringStreamType)
+            If type = StringStreamType.RichTextFormat Then Box.Rtf = text Else Box.Text = text
+            NewDocument()
+        End Sub
+
+        Public Sub Load(ByVal data As Byte(), ByVal type As BinaryStreamType)
+            Load(System.Text.Encoding.Default.GetString(data), StringStreamType.RichTextFormat)
+        End Sub
+
+        Public Sub Load(ByVal path As String, ByVal type As StreamType)
+            Load(System.IO.File.ReadAllText(path), If(type = StreamType.PlainText, StringStreamType.PlainText, StringStreamType.RichTextFormat))
+        End Sub
+
+        Public Sub Save(ByRef text As String, ByVal type As StringStreamType)
+            text = If(type = StringStreamType.RichTextFormat, Box.Rtf, Box.Text)
+        End Sub
+
+        Public Sub Save(ByRef data As Byte(), ByVal type As BinaryStreamType)
+            data = System.Text.Encoding.Default.GetBytes(Box.Rtf)
+        End Sub
+
+        Public Sub Save(ByVal path As String, ByVal type As StreamType)
+            Select Case type
+                Case StreamType.AdobePDF : SavePdf(path)
+                Case StreamType.PlainText : System.IO.File.WriteAllText(path, Box.Text)
+                Case Else : System.IO.File.WriteAllText(path, Box.Rtf)
+            End Select
+        End Sub
+
+        Public Sub Clear()
+            Box.Clear()
+            NewDocument()
+        End Sub
+
+        ' A loaded or cleared document has no headers, footers, fields or tables of its own yet.
+        Private Sub NewDocument()
+            Tables.Host.Reset()
+            For Each h In HeadersAndFooters.Items
+                Controls.Remove(h.Box)
+            Next
+            HeadersAndFooters.Items.Clear()
+            Active = Nothing
+            UpdateStrips()
+        End Sub
+#End Region
+
+#Region "Editing"
+        Public Sub Cut()
+            Box.Cut()
+        End Sub
+        Public Sub Copy()
+            Box.Copy()
+        End Sub
+        Public Sub Paste()
+            Box.Paste()
+        End Sub
+        Public Sub Undo()
+            Box.Undo()
+        End Sub
+        Public Sub Redo()
+            Box.Redo()
+        End Sub
+        Public Sub SelectAll()
+            Box.SelectAll()
+        End Sub
+
+        Public Function Find(ByVal text As String, ByVal start As Integer, ByVal options As FindOptions) As Integer
+            Find = Box.Find(text, start, CType(options, RichTextBoxFinds))
+            If Find >= 0 Then Box.Select(Find, text.Length)
+        End Function
+
+        Public Sub Find()
+            Dim dlg As New FindDialog(Box, False)
+            dlg.Show(FindForm())
+        End Sub
+
+        Public Sub Replace()
+            Dim dlg As New FindDialog(Box, True)
+            dlg.Show(FindForm())
+        End Sub
+
+        Public Property ZoomFactor As Integer
+            Get
+                Return mZoom
+            End Get
+            Set(ByVal value As Integer)
+                mZoom = value
+                Box.ZoomFactor = value / 100.0F
+            End Set
+        End Property
+
+        ' Page view shows the text as a sheet on a grey ground, with its header and footer strips.
+        Public Property ViewMode As ViewMode
+            Get
+                Return mViewMode
+            End Get
+            Set(ByVal value As ViewMode)
+                mViewMode = value
+                Padding = If(value = ViewMode.PageView, New Padding(20), New Padding(0))
+                BackColor = If(value = ViewMode.PageView, Color.Gray, SystemColors.Window)
+                UpdateStrips()
+            End Set
+        End Property
+#End Region
+
+#Region "Pages"
+        Public ReadOnly Property Pages As Integer
+            Get
+                Return PageTexts(Box.Text).Count
+            End Get
+        End Property
+
+        Public ReadOnly Property InputPosition As InputPosition
+            Get
+                Return New InputPosition(PageTexts(Box.Text.Substring(0, Box.SelectionStart)).Count)
+            End Get
+        End Property
+
+        ' The text laid out in pages: a form feed starts a page, lines are cut at 90 characters.
+        Friend Shared Function PageTexts(ByVal text As String) As List(Of List(Of String))
+            Dim pages As New List(Of List(Of String))
+            For Each sheet In text.Replace(vbCr, "").Split(ChrW(12))
+                pages.Add(New List(Of String))
+                For Each line In sheet.Split(ChrW(10))
+                    Do
+                        If pages(pages.Count - 1).Count = LinesPerPage Then pages.Add(New List(Of String))
+                        pages(pages.Count - 1).Add(line.Substring(0, Math.Min(90, line.Length)))
+                        line = line.Substring(Math.Min(90, line.Length))
+                    Loop While line <> ""
+                Next
+            Next
+            Return pages
+        End Function
+
+        ' The header or footer of a page: the first-page one on page 1 when it has text, else the primary one.
+        Friend Function Strip(ByVal page As Integer, ByVal header As Boolean) As HeaderFooter
+            Dim first = HeadersAndFooters.GetItem(If(header, HeaderFooterType.FirstHeader, HeaderFooterType.FirstFooter))
+            If page = 1 AndAlso first IsNot Nothing AndAlso first.Text <> "" Then Return first
+            Return HeadersAndFooters.GetItem(If(header, HeaderFooterType.PrimaryHeader, HeaderFooterType.PrimaryFooter))
+        End Function
+
+        ' Shows the strips of the page at the input position, with its page numbers, and the status line.
+        Friend Sub UpdateStrips()
+            If HeadersAndFooters Is Nothing Then Return
+            Dim page = InputPosition.Page
+            If page <> shownPage Then
+                shownPage = page
+                For Each h In HeadersAndFooters.Items
+                    For Each p In h.PageNumberFields
+                        h.Host.Replace(p, p.Shown())
+                    Next
+                Next
+            End If
+            For Each h In HeadersAndFooters.Items
+                h.Box.Visible = mViewMode = ViewMode.PageView AndAlso (h Is Active OrElse (h.Text <> "" AndAlso h Is Strip(page, h.IsHeader)))
+            Next
+            If StatusBar IsNot Nothing Then StatusBar.SetText("Page " & page & " of " & Pages)
+        End Sub
+
+        Private Sub DrawPage(ByVal pages As List(Of List(Of String)), ByVal n As Integer, ByVal draw As Action(Of String, Single))
+            Dim put = Sub(s As String, y As Single)
+                          If s <> "" Then draw(s.Replace(vbTab, "    "), y)
+                      End Sub
+            If Strip(n, True) IsNot Nothing Then put(Strip(n, True).TextFor(n), 40)
+            For i = 0 To pages(n - 1).Count - 1
+                put(pages(n - 1)(i), 80 + i * 12)
+            Next
+            If Strip(n, False) IsNot Nothing Then put(Strip(n, False).TextFor(n), 800)
+        End Sub
+
+        Private Sub SavePdf(ByVal path As String)
+            If System.IO.Path.DirectorySeparatorChar = "/"c AndAlso GlobalFontSettings.FontResolver Is Nothing Then
+                GlobalFontSettings.FontResolver = New FontFiles()
+            End If
+            Dim pages = PageTexts(Box.Text)
+            Dim font As New XFont("Arial", 10, XFontStyleEx.Regular, New XPdfFontOptions(PdfFontEncoding.WinAnsi))
+            Using pdf As New PdfDocument()
+                pdf.Options.NoCompression = True
+                pdf.Options.CompressContentStreams = False
+                For n = 1 To pages.Count
+                    Using g = XGraphics.FromPdfPage(pdf.AddPage())
+                        DrawPage(pages, n, Sub(s, y) g.DrawString(s, font, XBrushes.Black, 50, y))
+                    End Using
+                Next
+                pdf.Save(path)
+            End Using
+        End Sub
+
+        Public Sub Print(ByVal docName As String)
+            PrintDoc.DocumentName = docName
+            PrintDoc.Print()
+        End Sub
+
+        ' The preview draws the pages as pictures itself: Mono's print preview needs an installed printer.
+        Public Sub PrintPreview(ByVal docName As String)
+            Dim pages = PageTexts(Box.Text)
+            Using f As New Form With {.Text = docName, .Size = New Size(660, 720), .ShowInTaskbar = False}
+                Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
+                For n = 1 To pages.Count
+                    Dim sheet As New Bitmap(595, 842)
+                    sheet.SetResolution(72, 72)
+                    Using g = Graphics.FromImage(sheet)
+                        g.Clear(Color.White)
+                        DrawSheet(g, pages, n)
+                    End Using
+                    flow.Controls.Add(New PictureBox With {.Image = sheet, .Size = sheet.Size})
+                Next
+                f.Controls.Add(flow)
+                f.ShowDialog(Me)
+            End Using
+        End Sub
+
+        Private Sub DrawSheet(ByVal g As Graphics, ByVal pages As List(Of List(Of String)), ByVal n As Integer)
+            g.PageUnit = GraphicsUnit.Point
+            Using f As New Font("Arial", 10)
+                DrawPage(pages, n, Sub(s, y) g.DrawString(s, f, Brushes.Black, 50, y - 10))
+            End Using
+        End Sub
+
+        Private Sub PrintDoc_BeginPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles PrintDoc.BeginPrint
+            printPages = PageTexts(Box.Text)
+            printPage = 1
+        End Sub
+
+        Private Sub PrintDoc_PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
+            DrawSheet(e.Graphics, printPages, printPage)
+            printPage += 1
+            e.HasMorePages = printPage <= printPages.Count
+        End Sub
+#End Region
+
+#Region "Links"
+        Private Sub LinkClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+            Dim at = Box.SelectionStart
+            For Each link In DocumentLinks
+                If Box.SelectionLength = 0 AndAlso link.At <= at AndAlso at < link.At + link.Span Then
+                    OnDocumentLinkClicked(New DocumentLinkEventArgs(link))
+                    Exit For
+                End If
+            Next
+        End Sub
+
+        Protected Overridable Sub OnDocumentLinkClicked(ByVal e As DocumentLinkEventArgs)
+            RaiseEvent DocumentLinkClicked(Me, e)
+        End Sub
+#End Region
+
+#Region "Dialogs"
+        Public Function FontDialog() As DialogResult
+            Using dlg As New System.Windows.Forms.FontDialog With {.Font = If(Box.SelectionFont, Box.Font), .Color = Box.SelectionColor, .ShowColor = True}
+                FontDialog = dlg.ShowDialog(Me)
+                If FontDialog = DialogResult.OK Then
+                    Box.SelectionFont = dlg.Font
+                    Box.SelectionColor = dlg.Color
+                End If
+            End Using
+        End Function
+
+        Public Function ParagraphFormatDialog() As DialogResult
+            Return PropertiesDialog("Paragraph", Selection.ParagraphFormat)
+        End Function
+
+        Public Function TabDialog() As DialogResult
+            Return PropertiesDialog("Tabs", Selection.ParagraphFormat)
+        End Function
+
+        Public Function FormattingStylesDialog() As DialogResult
+            Return PropertiesDialog("Formatting", Selection)
+        End Function
+
+        Public Function TableFormatDialog() As DialogResult
+            Return PropertiesDialog("Table", Tables.GetItem())
+        End Function
+
+        Public Function ImageAttributesDialog() As DialogResult
+            Return PropertiesDialog("Image", Images.AtInput())
+        End Function
+
+        Public Function TextFrameAttributesDialog() As DialogResult
+            Return PropertiesDialog("Text Frame", TextFrames.AtInput())
+        End Function
+
+        ' A plain form with a property grid over the object; an image or frame is shown anew afterwards.
+        Private Function PropertiesDialog(ByVal title As String, ByVal item As Object) As DialogResult
+            If item Is Nothing Then Return DialogResult.None
+            Using f As New Form With {.Text = title, .ClientSize = New Size(320, 300), .StartPosition = FormStartPosition.CenterParent, .ShowInTaskbar = False}
+                f.Controls.Add(New PropertyGrid With {.Dock = DockStyle.Fill, .SelectedObject = item, .ToolbarVisible = False, .HelpVisible = False})
+                Dim ok As New Button With {.Text = "OK", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
+                f.Controls.Add(ok)
+                f.AcceptButton = ok
+                PropertiesDialog = f.ShowDialog(Me)
+            End Using
+            If TypeOf item Is Image OrElse TypeOf item Is TextFrame Then
+                Dim part As TextPart = item
+                part.Host.Replace(part, part.Shown())
+            End If
+        End Function
+#End Region
+
+    End Class
+
+    Public Class InputPosition
+        Friend Sub New(ByVal page As Integer)
+            Me.Page = page
+        End Sub
+        Public ReadOnly Property Page As Integer
+    End Class
+
+    Public Class RulerBar
+        Inherits Panel
+        Public Sub New()
+            Height = 20
+        End Sub
+    End Class
+
+    Public Class StatusBar
+        Inherits StatusStrip
+        Friend Sub SetText(ByVal text As String)
+            If Items.Count = 0 Then Items.Add(text) Else Items(0).Text = text
+        End Sub
+    End Class
+
+    ' Finds TrueType glyphs for PDFsharp where it has no font lookup of its own (Linux).
+    Friend Class FontFiles
+        Implements IFontResolver
+        Public Function ResolveTypeface(ByVal familyName As String, ByVal isBold As Boolean, ByVal isItalic As Boolean) As FontResolverInfo Implements IFontResolver.ResolveTypeface
+            Return New FontResolverInfo("sans")
+        End Function
+        Public Function GetFont(ByVal faceName As String) As Byte() Implements IFontResolver.GetFont
+            Return System.IO.File.ReadAllBytes(System.IO.Directory.GetFiles("/usr/share/fonts", "DejaVuSans.ttf", System.IO.SearchOption.AllDirectories)(0))
+        End Function
+    End Class
+
+    ' The plain find and replace dialog of the editor.
+    Friend Class FindDialog
+        Inherits Form
+        Private ReadOnly Box As RichTextBox
+        Private ReadOnly Title As String
+        Private ReadOnly txtFind As New TextBox With {.Width = 260}
+        Private ReadOnly txtReplace As New TextBox With {.Width = 260}
+        Private ReadOnly chkCase As New CheckBox With {.Text = "Match case", .AutoSize = True}
+
+        Friend Sub New(ByVal box As RichTextBox, ByVal replace As Boolean)
+            Me.Box = box
+            Title = If(replace, "Replace", "Find")
+            Text = Title
+            ClientSize = New Size(380, If(replace, 120, 90))
+            FormBorderStyle = FormBorderStyle.FixedToolWindow
+            ShowInTaskbar = False
+            Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill}
+            flow.Controls.Add(New Label With {.Text = "Find:", .Width = 90})
+            flow.Controls.Add(txtFind)
+            If replace Then
+                flow.Controls.Add(New Label With {.Text = "Replace with:", .Width = 90})
+                flow.Controls.Add(txtReplace)
+            End If
+            flow.Controls.Add(chkCase)
+            AddButton(flow, "Find Next", Sub() FindNext())
+            If replace Then
+                AddButton(flow, "Replace", Sub()
+                                               If Box.SelectionLength > 0 AndAlso String.Compare(Box.SelectedText, txtFind.Text, Not chkCase.Checked) = 0 Then Box.SelectedText = txtReplace.Text
+                                               FindNext()
+                                           End Sub)
+                AddButton(flow, "Replace All", Sub()
+                                                   Box.Select(0, 0)
+                                                   Do While FindNext()
+                                                       Box.SelectedText = txtReplace.Text
+                                                   Loop
+                                               End Sub)
+            End If
+            Controls.Add(flow)
+        End Sub
+
+        Private Sub AddButton(ByVal flow As FlowLayoutPanel, ByVal caption As String, ByVal action As Action)
+            Dim b As New Button With {.Text = caption, .AutoSize = True}
+            AddHandler b.Click, Sub() action()
+            flow.Controls.Add(b)
+        End Sub
+
+        Private Function FindNext() As Boolean
+            If txtFind.Text = "" Then Return False
+            Dim at = Box.Find(txtFind.Text, Math.Min(Box.SelectionStart + Box.SelectionLength, Box.TextLength), If(chkCase.Checked, RichTextBoxFinds.MatchCase, RichTextBoxFinds.None))
+            If at >= 0 Then Box.Select(at, txtFind.Text.Length)
+            Text = If(at < 0, Title & ": not found", Title)
+            Return at >= 0
+        End Function
+    End Class
+
+End Namespace

@@ -1,0 +1,180 @@
+Imports System.IO
+Imports TXTextControl
+
+''' <summary>
+''' The document editor (002): frmDocument's jobs, started from its ribbon items as a user does, with
+''' the modal dialogs they open answered by a DialogDriver.
+''' </summary>
+Public Class DocumentEditorTests
+    Implements IDisposable
+
+    ''' <summary>frmDocument with its editor and ribbon items reachable from the tests.</summary>
+    Private Class Document
+        Inherits AlneLio.TigerDoc.frmDocument
+
+        Public Sub New()
+            ' The word list is copied beside the tests, not beside the test runner.
+            SpellCheck.MainDictFile = Path.Combine(Folder, "C1SP_AE.dct")
+        End Sub
+
+        Public ReadOnly Property Editor As TextControl
+            Get
+                Return TextControl
+            End Get
+        End Property
+
+        Public Sub Click(ByVal itemName As String)
+            RibbonControl.Items.Find(Function(i) i.Name = itemName).PerformClick()
+        End Sub
+    End Class
+
+    Private Shared ReadOnly Folder As String = Path.GetDirectoryName(GetType(DocumentEditorTests).Assembly.Location)
+    Private ReadOnly Doc As New Document()
+
+    Public Sub New()
+        Doc.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Doc.Dispose()
+    End Sub
+
+    Private Sub SetText(ByVal text As String)
+        Doc.SetDocumentText("{\rtf1\ansi " & text & "\par}")
+    End Sub
+
+    Private Function PlainText() As String
+        PlainText = ""
+        Doc.Editor.Save(PlainText, StringStreamType.PlainText)
+    End Function
+
+    ''' <summary>Fills the named fields of a dialog and presses its OK button.</summary>
+    Private Shared Function Fill(ByVal dialog As Form, ByVal ParamArray fields() As String) As DialogResult
+        For i As Integer = 0 To fields.Length - 1 Step 2
+            Dim field As Control = dialog.Controls.Find(fields(i), True)(0)
+            If TypeOf field Is NumericUpDown Then
+                CType(field, NumericUpDown).Value = CDec(fields(i + 1))
+            ElseIf TypeOf field Is ComboBox Then
+                CType(field, ComboBox).SelectedItem = fields(i + 1)
+            Else
+                field.Text = fields(i + 1)
+            End If
+        Next
+        dialog.AcceptButton.PerformClick()
+        Return DialogResult.OK
+    End Function
+
+#Region "Editing (issue 3)"
+
+    <Fact>
+    Public Sub RtfRoundTripKeepsTextAndBoldRun()
+        SetText("plain {\b bold} end")
+        Dim rtf As String = Doc.GetDocumentText()
+        Doc.ClearText()
+        Doc.SetDocumentText(rtf)
+
+        Assert.Equal("plain bold end", PlainText().Trim())
+        Doc.Editor.Selection.Start = 6
+        Doc.Editor.Selection.Length = 4
+        Assert.True(Doc.Editor.Selection.Bold)
+        Doc.Editor.Selection.Start = 0
+        Doc.Editor.Selection.Length = 5
+        Assert.False(Doc.Editor.Selection.Bold)
+    End Sub
+
+    <Fact>
+    Public Sub BoldItemTogglesBoldOnTheSelection()
+        SetText("Hello world")
+        Doc.Editor.Selection.Start = 0
+        Doc.Editor.Selection.Length = 5
+
+        Doc.Click("itmBold")
+        Assert.True(Doc.Editor.Selection.Bold)
+        Doc.Click("itmBold")
+        Assert.False(Doc.Editor.Selection.Bold)
+    End Sub
+
+    <Fact>
+    Public Sub SavedFileOpensWithTheSameText()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "tigerdoc-test.rtf")
+        SetText("Saved {\b text}")
+        Doc.FileHandler1.DocumentFileName = file
+        Doc.FileHandler1.FileSave()
+        Assert.False(Doc.FileHandler1.DocumentDirty)
+        Doc.ClearText()
+
+        ' The open dialog is answered with the file's path typed into its name box.
+        Using New DialogDriver(Function(f)
+                                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                   Return Fill(f)
+                               End Function)
+            Doc.FileHandler1.FileOpen()
+        End Using
+        Assert.Equal("Saved text", PlainText().Trim())
+        Assert.Equal("tigerdoc-test.rtf", Doc.FileHandler1.DocumentName)
+    End Sub
+
+#End Region
+
+#Region "Document parts (issue 4)"
+
+    <Fact>
+    Public Sub SpellCheckReportsMisspeltWordAndChangesIt()
+        SetText("This word is mispelled here.")
+        Dim reported As String = ""
+        Using New DialogDriver(Function(f)
+                                   If f.Name <> "SpellDialog" Then Return DialogResult.OK
+                                   reported = f.Controls.Find("txtChangeTo", True)(0).Text
+                                   f.Controls.Find("txtChangeTo", True)(0).Text = "misspelled"
+                                   CType(f.Controls.Find("btnChange", True)(0), Button).PerformClick()
+                                   Return DialogResult.OK
+                               End Function)
+            Doc.Click("itmSpellCheck")
+        End Using
+        Assert.Equal("mispelled", reported)
+        Assert.Equal("This word is misspelled here.", PlainText().Trim())
+    End Sub
+
+    <Fact>
+    Public Sub PageNumbersGoIntoTheFooter()
+        SetText("Some text")
+        Using New DialogDriver(Function(f) Fill(f, "cboPlacement", "Footer", "cboNumberType", "Arabic", "txtFirstText", "Page ", "txtSecondText", "of"))
+            Doc.Click("itmPageNumbers")
+        End Using
+        Dim footer As HeaderFooter = Doc.Editor.HeadersAndFooters.GetItem(HeaderFooterType.PrimaryFooter)
+        Assert.Equal(1, footer.PageNumberFields.Count)
+        Assert.Equal("Page 1 of 1", footer.Text)
+        Assert.Equal("", Doc.Editor.HeadersAndFooters.GetItem(HeaderFooterType.PrimaryHeader).Text)
+    End Sub
+
+    <Fact>
+    Public Sub InsertedTableGrowsByARowBelow()
+        SetText("Before the table")
+        Doc.Editor.Selection.Start = 16
+        Using New DialogDriver(Function(f) Fill(f, "numRows", "2", "numColumns", "3"))
+            Doc.Click("itmTableInsert")
+        End Using
+        Dim table As Table = Doc.Editor.Tables.GetItem()
+        Assert.Equal(2, table.Rows.Count)
+        Assert.Equal(3, table.Columns.Count)
+
+        Doc.Click("itmTableRowBelow")
+        Assert.Equal(3, table.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PdfExportWritesAPdfHoldingTheText()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "tigerdoc-test.pdf")
+        If System.IO.File.Exists(file) Then System.IO.File.Delete(file)
+        SetText("Exported words")
+        Using New DialogDriver(Function(f) Fill(f, "txtFileName", file))
+            Doc.Click("itmPDF")
+        End Using
+        Dim content As String = System.Text.Encoding.ASCII.GetString(System.IO.File.ReadAllBytes(file))
+        Assert.StartsWith("%PDF", content)
+        Assert.Contains("Exported words", content)
+    End Sub
+
+#End Region
+
+End Class
