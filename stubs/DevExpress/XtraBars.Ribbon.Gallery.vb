@@ -145,7 +145,7 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            Using cache As New GraphicsCache(e.Graphics)
+            Using cache As New GraphicsCache(e.Graphics), bold As New Font(Font, FontStyle.Bold)
                 For Each cell As KeyValuePair(Of Object, Rectangle) In Cells()
                     Dim r As Rectangle = cell.Value
                     r.Offset(AutoScrollPosition)
@@ -153,7 +153,7 @@ Namespace DevExpress.XtraBars.Ribbon
                     Dim group As GalleryItemGroup = TryCast(cell.Key, GalleryItemGroup)
                     If group IsNot Nothing Then
                         e.Graphics.FillRectangle(SystemBrushes.Control, r)
-                        e.Graphics.DrawString(group.Caption, New Font(Font, FontStyle.Bold), SystemBrushes.ControlText, r.X + 4, r.Y + 2)
+                        e.Graphics.DrawString(group.Caption, bold, SystemBrushes.ControlText, r.X + 4, r.Y + 2)
                     Else
                         PaintItem(cache, CType(cell.Key, GalleryItem), r)
                     End If

@@ -80,7 +80,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Inherits Control
         Private fPage As RibbonPage
         Private ReadOnly header As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Top}
-        Private ReadOnly body As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .BackColor = Color.FromArgb(223, 232, 245)}
+        Private ReadOnly body As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoScroll = True, .BackColor = Color.FromArgb(223, 232, 245)}
 
         Public Sub New()
             Dock = DockStyle.Top
@@ -141,6 +141,12 @@ Namespace DevExpress.XtraBars.Ribbon
             If SelectedPage IsNot Nothing Then
                 For Each group As RibbonPageGroup In SelectedPage.Groups
                     body.Controls.Add(CreateGroup(group))
+                Next
+            End If
+            ' Groups wider than the ribbon leave room for its scroll bar.
+            If body.Controls.Cast(Of Control).Sum(Function(box) box.Width + 6) > Width Then
+                For Each box As Control In body.Controls
+                    box.Height -= SystemInformation.HorizontalScrollBarHeight
                 Next
             End If
             ResumeLayout()

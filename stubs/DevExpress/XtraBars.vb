@@ -39,7 +39,7 @@ Namespace DevExpress.XtraBars
         Inherits Component
         Private fVisibility As BarItemVisibility
         ' The tool strip items now showing this item.
-        Protected ReadOnly Views As New List(Of ToolStripItem)
+        Friend ReadOnly Views As New List(Of ToolStripItem)
 
         Public Property Caption As String = ""
         Public Property Description As String = ""
@@ -283,9 +283,17 @@ Namespace DevExpress.XtraBars
             Gallery.MakeVisible(item)
         End Sub
 
+        ' The gallery, with a button that opens its GalleryDropDown when it has one.
         Friend Overrides Function CreateViewCore(ByVal kind As ViewKind) As ToolStripItem
-            Dim view As New Ribbon.GalleryView(Gallery, False) With {.Size = New Size(300, 78)}
-            Return New ToolStripControlHost(view) With {.AutoSize = False, .Size = view.Size}
+            Dim panel As New Panel
+            panel.Controls.Add(New Ribbon.GalleryView(Gallery, False) With {.Dock = DockStyle.Fill})
+            If GalleryDropDown IsNot Nothing Then
+                Dim button As New XtraEditors.DropDownButton
+                Dim dropDown As ToolStripDropDown = GalleryDropDown.CreateDropDown()
+                AddHandler button.Click, Sub() dropDown.Show(button, New Point(0, button.Height))
+                panel.Controls.Add(button)
+            End If
+            Return New ToolStripControlHost(panel) With {.AutoSize = False, .Size = New Size(300, 78)}
         End Function
 
         Private Sub RaiseItemClick(ByVal e As Ribbon.GalleryItemClickEventArgs) Implements Ribbon.IGalleryOwner.RaiseItemClick

@@ -70,21 +70,50 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        ' A numeric entry is shown again in the mask's format once it is accepted.
+        ' A number typed in is shown again in the mask's format once the box is left.
         Protected Overrides Sub OnValidated(ByVal e As EventArgs)
             MyBase.OnValidated(e)
-            If Numeric Then EditValue = EditValue
+            If Numeric AndAlso EditValue IsNot Nothing Then EditValue = EditValue
         End Sub
     End Class
 
-    ''' <summary>A date picker with a check box; EditValue is the Date, or Nothing while unchecked.</summary>
-    Public Class DateEdit
-        Inherits DateTimePicker
+    ''' <summary>A small button with a down arrow, docked at the right, that opens a drop-down.</summary>
+    Friend Class DropDownButton
+        Inherits Button
 
         Public Sub New()
-            Format = DateTimePickerFormat.Short
-            ShowCheckBox = True
-            Checked = False
+            Dock = DockStyle.Right
+            Width = 18
+            BackColor = SystemColors.Control
+            Cursor = Cursors.Default
+        End Sub
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim x As Integer = Width \ 2
+            Dim y As Integer = Height \ 2
+            e.Graphics.FillPolygon(Brushes.Black, {New Point(x - 4, y - 2), New Point(x + 4, y - 2), New Point(x, y + 2)})
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' A date box: EditValue is the Date (Nothing when empty). A date typed in replaces the day when the box is left;
+    ''' the button drops down a calendar.
+    ''' </summary>
+    Public Class DateEdit
+        Inherits TextBox
+        Private fValue As Object
+        Private ReadOnly dropDown As New ToolStripDropDown
+        Private WithEvents calendar As New Global.DevExpress.XtraEditors.Controls.CalendarControl With {.Size = New Size(194, 150)}
+
+        Public Sub New()
+            Dim button As New DropDownButton
+            AddHandler button.Click, Sub()
+                                         calendar.FirstMonth = If(fValue Is Nothing, Date.Today, CDate(fValue))
+                                         dropDown.Show(Me, New Point(0, Height))
+                                     End Sub
+            Controls.Add(button)
+            dropDown.Items.Add(New ToolStripControlHost(calendar) With {.AutoSize = False, .Size = calendar.Size})
         End Sub
 
         Public ReadOnly Property Properties As New Repository.RepositoryItemDateEdit
@@ -92,17 +121,31 @@ Namespace DevExpress.XtraEditors
 
         Public Property EditValue As Object
             Get
-                Return If(Checked, CObj(Value), Nothing)
+                Return fValue
             End Get
             Set(ByVal value As Object)
-                If value Is Nothing OrElse CDate(value) < MinDate OrElse CDate(value) > MaxDate Then
-                    Checked = False
-                Else
-                    Me.Value = CDate(value)
-                    Checked = True
-                End If
+                fValue = If(value Is Nothing, Nothing, CObj(CDate(value)))
+                Text = If(value Is Nothing, "", CDate(value).ToShortDateString())
+                calendar.Marked = If(value Is Nothing, Nothing, CDate(value).Date)
             End Set
         End Property
+
+        Private Sub Calendar_DayClick(ByVal day As Date) Handles calendar.DayClick
+            dropDown.Close()
+            EditValue = day
+        End Sub
+
+        Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+            MyBase.OnValidated(e)
+            Dim typed As Date
+            If Text.Trim() = "" Then
+                EditValue = Nothing
+            ElseIf Not Date.TryParse(Text, typed) Then
+                EditValue = fValue
+            ElseIf fValue Is Nothing OrElse typed.Date <> CDate(fValue).Date Then
+                EditValue = typed
+            End If
+        End Sub
     End Class
 
 End Namespace
@@ -131,6 +174,100 @@ Namespace DevExpress.XtraEditors.Controls
         StretchHorizontal
         StretchVertical
     End Enum
+
+    ''' <summary>
+    ''' Months side by side from FirstMonth, the marked day shaded; a click on a day calls OnDayClick, a click on either
+    ''' end of the title row shows earlier or later months.
+    ''' </summary>
+    Public Class CalendarControl
+        Inherits Control
+        Private Const CellWidth As Integer = 26
+        Private Const CellHeight As Integer = 18
+        Private Const MonthWidth As Integer = 7 * CellWidth + 12
+        Private fFirst As Date = Date.Today.AddDays(1 - Date.Today.Day)
+
+        Friend Event DayClick(ByVal day As Date)
+
+        Public Sub New()
+            DoubleBuffered = True
+            ResizeRedraw = True
+            BackColor = Color.White
+        End Sub
+
+        Friend Property Marked As Date
+
+        ''' <summary>The first month shown (the month of the date given).</summary>
+        Protected Friend Property FirstMonth As Date
+            Get
+                Return fFirst
+            End Get
+            Set(ByVal value As Date)
+                fFirst = value.Date.AddDays(1 - value.Day)
+                Invalidate()
+            End Set
+        End Property
+
+        Protected Overridable Function MarkedDay() As Date
+            Return Marked
+        End Function
+
+        Protected Overridable Sub OnDayClick(ByVal day As Date)
+            RaiseEvent DayClick(day)
+        End Sub
+
+        Private ReadOnly Property Months As Integer
+            Get
+                Return Math.Max(1, Width \ MonthWidth)
+            End Get
+        End Property
+
+        ' Each day shown with its cell: under each month's title and day names, one row a week.
+        Private Function Days() As List(Of KeyValuePair(Of Date, Rectangle))
+            Dim result As New List(Of KeyValuePair(Of Date, Rectangle))
+            For m As Integer = 0 To Months - 1
+                Dim month As Date = fFirst.AddMonths(m)
+                For d As Integer = 0 To Date.DaysInMonth(month.Year, month.Month) - 1
+                    Dim cell As Integer = CInt(month.DayOfWeek) + d
+                    result.Add(New KeyValuePair(Of Date, Rectangle)(month.AddDays(d), New Rectangle(m * MonthWidth + 6 + (cell Mod 7) * CellWidth, 2 * CellHeight + (cell \ 7) * CellHeight, CellWidth, CellHeight)))
+                Next
+            Next
+            Return result
+        End Function
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim g As Graphics = e.Graphics
+            g.FillRectangle(Brushes.LightSteelBlue, 0, 0, Months * MonthWidth, CellHeight)
+            g.DrawString("<", Font, Brushes.Black, 4, 2)
+            g.DrawString(">", Font, Brushes.Black, Months * MonthWidth - 14, 2)
+            Dim names As String() = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortestDayNames
+            For m As Integer = 0 To Months - 1
+                Dim title As String = fFirst.AddMonths(m).ToString("MMMM yyyy")
+                g.DrawString(title, Font, Brushes.Black, m * MonthWidth + (MonthWidth - g.MeasureString(title, Font).Width) / 2, 2)
+                For d As Integer = 0 To 6
+                    g.DrawString(names(d), Font, Brushes.Gray, m * MonthWidth + 8 + d * CellWidth, CellHeight + 2)
+                Next
+            Next
+            Using bold As New Font(Font, FontStyle.Bold)
+                For Each day As KeyValuePair(Of Date, Rectangle) In Days()
+                    If day.Key = MarkedDay() Then g.FillRectangle(Brushes.LightSteelBlue, day.Value)
+                    g.DrawString(day.Key.Day.ToString(), If(day.Key = Date.Today, bold, Font), Brushes.Black, day.Value.X + 2, day.Value.Y + 2)
+                Next
+            End Using
+        End Sub
+
+        Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
+            MyBase.OnMouseClick(e)
+            If e.Y < CellHeight Then
+                If e.X < 20 Then FirstMonth = fFirst.AddMonths(-1)
+                If e.X > Months * MonthWidth - 20 Then FirstMonth = fFirst.AddMonths(1)
+            Else
+                Dim hit As KeyValuePair(Of Date, Rectangle) = Days().FirstOrDefault(Function(day) day.Value.Contains(e.Location))
+                If hit.Key <> Nothing Then OnDayClick(hit.Key)
+            End If
+            Invalidate()
+        End Sub
+    End Class
 
     Public Class EditorButton
         Public Sub New()

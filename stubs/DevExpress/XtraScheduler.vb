@@ -568,83 +568,26 @@ Namespace DevExpress.XtraScheduler
         End Sub
     End Class
 
-    ''' <summary>
-    ''' Months side by side (from the month of its SchedulerControl's Start); clicking a day makes it the timeline's
-    ''' first day, clicking the left or right end of the title row shows earlier or later months.
-    ''' </summary>
+    ''' <summary>A calendar whose marked day is its SchedulerControl's Start; clicking a day moves the timeline there.</summary>
     Public Class DateNavigator
-        Inherits Control
+        Inherits Global.DevExpress.XtraEditors.Controls.CalendarControl
         Implements ISupportInitialize
-        Private Const CellWidth As Integer = 24
-        Private Const CellHeight As Integer = 18
-        Private Const MonthWidth As Integer = 7 * CellWidth + 12
-        Private firstMonth As Date = New Date(Date.Today.Year, Date.Today.Month, 1)
-
-        Public Sub New()
-            DoubleBuffered = True
-            ResizeRedraw = True
-            BackColor = Color.White
-        End Sub
 
         Public Property SchedulerControl As SchedulerControl
         Public Property View As Global.DevExpress.XtraEditors.Controls.DateEditCalendarViewType
 
         Protected Overrides Sub OnCreateControl()
             MyBase.OnCreateControl()
-            If SchedulerControl IsNot Nothing Then firstMonth = SchedulerControl.Start.AddDays(1 - SchedulerControl.Start.Day)
+            If SchedulerControl IsNot Nothing Then FirstMonth = SchedulerControl.Start
         End Sub
 
-        Private ReadOnly Property Months As Integer
-            Get
-                Return Math.Max(1, Width \ MonthWidth)
-            End Get
-        End Property
-
-        ' Each day shown with its cell: under each month's title and day names, one row a week.
-        Private Function Days() As List(Of KeyValuePair(Of Date, Rectangle))
-            Dim result As New List(Of KeyValuePair(Of Date, Rectangle))
-            For m As Integer = 0 To Months - 1
-                Dim month As Date = firstMonth.AddMonths(m)
-                For d As Integer = 0 To Date.DaysInMonth(month.Year, month.Month) - 1
-                    Dim cell As Integer = CInt(month.DayOfWeek) + d
-                    result.Add(New KeyValuePair(Of Date, Rectangle)(month.AddDays(d), New Rectangle(m * MonthWidth + 6 + (cell Mod 7) * CellWidth, 2 * CellHeight + (cell \ 7) * CellHeight, CellWidth, CellHeight)))
-                Next
-            Next
-            Return result
+        Protected Overrides Function MarkedDay() As Date
+            Return If(SchedulerControl Is Nothing, Nothing, SchedulerControl.Start)
         End Function
 
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
-            Dim g As Graphics = e.Graphics
-            g.FillRectangle(Brushes.LightSteelBlue, 0, 0, Months * MonthWidth, CellHeight)
-            g.DrawString("<", Font, Brushes.Black, 4, 2)
-            g.DrawString(">", Font, Brushes.Black, Months * MonthWidth - 14, 2)
-            Dim names As String() = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortestDayNames
-            For m As Integer = 0 To Months - 1
-                Dim title As String = firstMonth.AddMonths(m).ToString("MMMM yyyy")
-                g.DrawString(title, Font, Brushes.Black, m * MonthWidth + (MonthWidth - g.MeasureString(title, Font).Width) / 2, 2)
-                For d As Integer = 0 To 6
-                    g.DrawString(names(d), Font, Brushes.Gray, m * MonthWidth + 8 + d * CellWidth, CellHeight + 2)
-                Next
-            Next
-            Using bold As New Font(Font, FontStyle.Bold)
-                For Each day As KeyValuePair(Of Date, Rectangle) In Days()
-                    If SchedulerControl IsNot Nothing AndAlso day.Key = SchedulerControl.Start Then g.FillRectangle(Brushes.LightSteelBlue, day.Value)
-                    g.DrawString(day.Key.Day.ToString(), If(day.Key = Date.Today, bold, Font), Brushes.Black, day.Value.X + 2, day.Value.Y + 2)
-                Next
-            End Using
-        End Sub
-
-        Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
-            MyBase.OnMouseClick(e)
-            If e.Y < CellHeight Then
-                If e.X < 20 Then firstMonth = firstMonth.AddMonths(-1)
-                If e.X > Months * MonthWidth - 20 Then firstMonth = firstMonth.AddMonths(1)
-            Else
-                Dim hit As KeyValuePair(Of Date, Rectangle) = Days().FirstOrDefault(Function(day) day.Value.Contains(e.Location))
-                If hit.Key <> Nothing AndAlso SchedulerControl IsNot Nothing Then SchedulerControl.Start = hit.Key
-            End If
-            Invalidate()
+        Protected Overrides Sub OnDayClick(ByVal day As Date)
+            MyBase.OnDayClick(day)
+            If SchedulerControl IsNot Nothing Then SchedulerControl.Start = day
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

@@ -289,6 +289,7 @@ Namespace SD.LLBLGen.Pro.ORMSupportClasses
 
         Private ReadOnly _elements As New List(Of IPrefetchPathElement2)
 
+        ''' <summary>Each element names the relation it follows, so the root entity type adds nothing.</summary>
         Public Sub New(rootEntityType As Integer)
         End Sub
 

@@ -15,7 +15,7 @@ Public Class ActivationTests
     Private Shared Function Check(ByVal email As String, ByVal choice As DialogResult, ByRef captions As List(Of String)) As Boolean
         Using driver As New DialogDriver(Function(f)
                                              If TypeOf f Is dlgActivation Then
-                                                 CType(f, dlgActivation).txtEmail.Text = email
+                                                 f.Controls.OfType(Of TextBox)().First().Text = email
                                                  Return choice
                                              End If
                                              Return DialogResult.OK
