@@ -285,7 +285,7 @@ Namespace DevExpress.XtraBars
 
         ' The gallery, with a button that opens its GalleryDropDown when it has one.
         Friend Overrides Function CreateViewCore(ByVal kind As ViewKind) As ToolStripItem
-            Dim panel As New Panel
+            Dim panel As New Panel With {.MinimumSize = New Size(300, 78)}
             panel.Controls.Add(New Ribbon.GalleryView(Gallery, False) With {.Dock = DockStyle.Fill})
             If GalleryDropDown IsNot Nothing Then
                 Dim button As New XtraEditors.DropDownButton

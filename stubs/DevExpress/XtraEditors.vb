@@ -86,6 +86,8 @@ Namespace DevExpress.XtraEditors
             Width = 18
             BackColor = SystemColors.Control
             Cursor = Cursors.Default
+            ' Tab leaves the editor instead of stopping on its own button, so the editor is validated.
+            TabStop = False
         End Sub
 
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
