@@ -22,6 +22,11 @@ Public Class ActivationTests
                                          End Function)
             Check = New Activation().CheckActivationStatus(ModuleEntity.ModuleTypes.TigerPM)
             captions = driver.Captions
+            ' Lets the closed windows finish here, as the program's next message loop would, not in the next test.
+            For i As Integer = 1 To 10
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Next
         End Using
     End Function
 
