@@ -56,7 +56,9 @@ Namespace Global.AlneLio.Rebrander
         End Sub
 
         Private Sub Banner_ItemClick(ByVal sender As Object, ByVal e As ItemClickEventArgs)
-            If Banner.Bannerurl <> "" Then Process.Start(Banner.Bannerurl)
+            If Banner.Bannerurl = "" Then Return
+            ' Mono's Process.Start opens no address: on Unix the address goes to xdg-open (Debian's xdg-utils).
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", Banner.Bannerurl) Else Process.Start(Banner.Bannerurl)
         End Sub
 
     End Class

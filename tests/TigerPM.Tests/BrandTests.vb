@@ -12,8 +12,13 @@ Imports FirebirdSql.Data.FirebirdClient
 Public Class BrandTests
 
     <Fact>
-    Public Sub BannerImageGoesIntoTheBarItem()
+    Public Sub BannerImageGoesIntoTheBarItemAndAClickOpensItsAddress()
         Dim unused As New BrandingDataTests()
+        ' A stand-in xdg-open, first on PATH, writes down the address it gets.
+        Dim bin As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        File.WriteAllText(bin & "/xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" > """ & bin & "/opened""" & vbLf)
+        Process.Start("chmod", "+x " & bin & "/xdg-open").WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & Environment.GetEnvironmentVariable("PATH"))
         Dim picture As New MemoryStream()
         Using image As New Bitmap(4, 2)
             image.Save(picture, Imaging.ImageFormat.Png)
@@ -28,6 +33,12 @@ Public Class BrandTests
         Brand.GetCurrentBranding.AddPictureBarItem(item)
         Assert.Equal(New Size(4, 2), CType(item.EditValue, Image).Size)
         Assert.Equal(BarItemVisibility.Always, item.Visibility)
+        item.PerformClick()
+        For i As Integer = 1 To 50
+            If File.Exists(bin & "/opened") AndAlso File.ReadAllText(bin & "/opened") <> "" Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal("http://example.invalid" & vbLf, File.ReadAllText(bin & "/opened"))
     End Sub
 
     <Fact>
