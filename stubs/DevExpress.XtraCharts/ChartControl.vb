@@ -371,7 +371,14 @@ Namespace DevExpress.XtraCharts
         Private Function CreatePrintDocument() As PrintDocument
             Dim doc As New PrintDocument()
             doc.DocumentName = Name
-            AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs) DrawChart(e.Graphics, e.MarginBounds)
+            AddHandler doc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
+                                          ' Mono's printer Graphics places text in points (1/72 inch) whatever its page unit (1/100 inch),
+                                          ' so the text landed 100/72 times farther out, the legend off the page: a printer gets points.
+                                          Dim k As Single = If(doc.PrintController.IsPreview, 1, 0.72F)
+                                          If k < 1 Then e.Graphics.PageUnit = GraphicsUnit.Point
+                                          Dim m As Rectangle = e.MarginBounds
+                                          DrawChart(e.Graphics, Rectangle.Round(New RectangleF(m.X * k, m.Y * k, m.Width * k, m.Height * k)))
+                                      End Sub
             Return doc
         End Function
 

@@ -288,14 +288,12 @@ Namespace DevExpress.XtraScheduler
         Private ReadOnly selected As New List(Of Appointment)
         Private anchorDay As Date
         Private hinted As Appointment
-        Private ReadOnly document As New PrintDocument
+        Private ReadOnly document As PrintDocument = NewDocument()
 
         Public Sub New()
             DoubleBuffered = True
             ResizeRedraw = True
             BackColor = Color.White
-            AddHandler document.QueryPageSettings, Sub(sender, e) e.PageSettings.Landscape = True
-            AddHandler document.PrintPage, Sub(sender, e) Draw(e.Graphics, e.MarginBounds)
         End Sub
 
         Public Property ActiveViewType As SchedulerViewType = SchedulerViewType.Timeline
@@ -399,8 +397,17 @@ Namespace DevExpress.XtraScheduler
             End Using
         End Sub
 
+        ' The timeline on landscape pages. The preview gets a document of its own: Mono's preview leaves its
+        ' print controller on the document it shows, which then prints no more.
+        Private Function NewDocument() As PrintDocument
+            Dim doc As New PrintDocument
+            AddHandler doc.QueryPageSettings, Sub(sender, e) e.PageSettings.Landscape = True
+            AddHandler doc.PrintPage, Sub(sender, e) Draw(e.Graphics, e.MarginBounds)
+            Return doc
+        End Function
+
         Public Sub ShowPrintPreview()
-            Using dialog As New PrintPreviewDialog With {.Document = document}
+            Using preview As PrintDocument = NewDocument(), dialog As New PrintPreviewDialog With {.Document = preview}
                 dialog.ShowDialog(Me)
             End Using
         End Sub
