@@ -1045,7 +1045,7 @@ Public Class frmDocument
                 TextControl.Selection.Text = SpellCheck.DialogChangedWord
                 ' The search resumes past the text just written, measured by the selection length
                 ' after replacement.
-                findStart += TextControl.Selection.Length
+                findStart = resultFind + TextControl.Selection.Length
                 resultFind = TextControl.Find(SpellCheck.CheckWord, findStart, FindOptions.MatchCase)
             End While
             ChangeAllFlag = False

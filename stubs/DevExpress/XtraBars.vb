@@ -283,7 +283,7 @@ Namespace DevExpress.XtraBars
             Gallery.MakeVisible(item)
         End Sub
 
-        ' The gallery, with a button that opens its GalleryDropDown when it has one.
+        ' The gallery, with a button that opens its GalleryDropDown when it has one; the drop-down goes with the panel.
         Friend Overrides Function CreateViewCore(ByVal kind As ViewKind) As ToolStripItem
             Dim panel As New Panel With {.MinimumSize = New Size(300, 78)}
             panel.Controls.Add(New Ribbon.GalleryView(Gallery, False) With {.Dock = DockStyle.Fill})
@@ -291,6 +291,7 @@ Namespace DevExpress.XtraBars
                 Dim button As New XtraEditors.DropDownButton
                 Dim dropDown As ToolStripDropDown = GalleryDropDown.CreateDropDown()
                 AddHandler button.Click, Sub() dropDown.Show(button, New Point(0, button.Height))
+                AddHandler panel.Disposed, Sub() dropDown.Dispose()
                 panel.Controls.Add(button)
             End If
             Return New ToolStripControlHost(panel) With {.AutoSize = False, .Size = New Size(300, 78)}

@@ -130,15 +130,19 @@ Namespace TXTextControl
             End Get
         End Property
 
-        ' Inserts the item at the input position; links are coloured blue and underlined.
+        ' Inserts the item at the input position; links are coloured blue and underlined, and the caret
+        ' after them keeps the format that was there before.
         Public Function Add(ByVal item As T) As Boolean
             If Not item.Prepare() Then Return False
+            Dim oldColor = If(Host.Box.SelectionColor.IsEmpty, Host.Box.ForeColor, Host.Box.SelectionColor), oldFont = If(Host.Box.SelectionFont, Host.Box.Font)
             Host.Insert(item)
             If TypeOf item Is HypertextLink OrElse TypeOf item Is DocumentLink Then
                 Host.Box.Select(item.At, item.Span)
                 Host.Box.SelectionColor = Color.Blue
-                Host.Box.SelectionFont = New Font(If(Host.Box.SelectionFont, Host.Box.Font), FontStyle.Underline)
+                Host.Box.SelectionFont = New Font(oldFont, FontStyle.Underline)
                 Host.Box.Select(item.At + item.Span, 0)
+                Host.Box.SelectionColor = oldColor
+                Host.Box.SelectionFont = oldFont
             End If
             Return True
         End Function
@@ -387,6 +391,9 @@ Namespace TXTextControl
     ' Shown as "[Image: name]"; with no file name, adding it asks for the file.
     Public Class Image
         Inherits TextPart
+        Private loaded As String
+        Private mPicture As System.Drawing.Image
+
         Public Sub New()
         End Sub
         Public Sub New(ByVal fileName As String)
@@ -407,6 +414,19 @@ Namespace TXTextControl
 
         Friend Overrides Function Shown() As String
             Return "[Image: " & System.IO.Path.GetFileName(FileName) & "]"
+        End Function
+
+        ' The picture in the file, read once for each file name; Nothing when the file holds none.
+        Friend Function Picture() As System.Drawing.Image
+            If loaded <> FileName Then
+                loaded = FileName
+                mPicture = Nothing
+                Try
+                    mPicture = System.Drawing.Image.FromFile(FileName)
+                Catch ex As Exception
+                End Try
+            End If
+            Return mPicture
         End Function
     End Class
 

@@ -35,12 +35,15 @@ Namespace TXTextControl
             End Set
         End Property
 
+        ' Text written over a selection stays selected; text written at the caret leaves the caret after it.
         Public Property Text As String
             Get
                 Return Box.SelectedText
             End Get
             Set(ByVal value As String)
+                Dim at = Box.SelectionStart, replacing = Box.SelectionLength > 0
                 Box.SelectedText = value
+                If replacing Then Box.Select(at, Box.SelectionStart - at)
             End Set
         End Property
 

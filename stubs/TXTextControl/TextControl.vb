@@ -1,6 +1,7 @@
 ' Stand-in for TX Text Control's TXTextControl.TextControl: a text editor over a RichTextBox. Page view,
 ' headers and footers, fields, tables, images, text frames and links are plain objects (Parts.vb), shown
 ' as plain text in the editor and as one-line strips above and below it; PDF is written with PDFsharp.
+Imports System.Text.RegularExpressions
 Imports PdfSharp.Drawing
 Imports PdfSharp.Fonts
 Imports PdfSharp.Pdf
@@ -49,10 +50,9 @@ Namespace TXTextControl
         Inherits Panel
 
         Friend Const LinesPerPage As Integer = 50
-        Friend ReadOnly Box As New RichTextBox With {.Dock = DockStyle.Fill, .BorderStyle = BorderStyle.None, .HideSelection = False}
+        Friend ReadOnly Box As New Editor With {.Dock = DockStyle.Fill, .BorderStyle = BorderStyle.None, .HideSelection = False}
         Friend Active As HeaderFooter
         Private mViewMode As ViewMode = ViewMode.NormalView
-        Private mZoom As Integer = 100
         Private shownPage As Integer = 1
         Private printPages As List(Of List(Of String))
         Private printPage As Integer
@@ -143,6 +143,7 @@ Namespace TXTextControl
 
         ' A loaded or cleared document has no headers, footers, fields or tables of its own yet.
         Private Sub NewDocument()
+            Box.Rescale(1, Box.Zoom)
             Tables.Host.Reset()
             For Each h In HeadersAndFooters.Items
                 Controls.Remove(h.Box)
@@ -165,9 +166,11 @@ Namespace TXTextControl
         End Sub
         Public Sub Undo()
             Box.Undo()
+            Box.Invalidate()
         End Sub
         Public Sub Redo()
             Box.Redo()
+            Box.Invalidate()
         End Sub
         Public Sub SelectAll()
             Box.SelectAll()
@@ -190,11 +193,10 @@ Namespace TXTextControl
 
         Public Property ZoomFactor As Integer
             Get
-                Return mZoom
+                Return CInt(Box.Zoom * 100)
             End Get
             Set(ByVal value As Integer)
-                mZoom = value
-                Box.ZoomFactor = value / 100.0F
+                Box.Zoom = value / 100.0F
             End Set
         End Property
 
@@ -225,20 +227,35 @@ Namespace TXTextControl
             End Get
         End Property
 
-        ' The text laid out in pages: a form feed starts a page, lines are cut at 90 characters.
-        Friend Shared Function PageTexts(ByVal text As String) As List(Of List(Of String))
+        ' The text laid out in pages: a form feed starts a page, lines are cut at 90 characters, and an
+        ' image's line is followed by empty ones for the rows its picture takes.
+        Friend Function PageTexts(ByVal text As String) As List(Of List(Of String))
             Dim pages As New List(Of List(Of String))
             For Each sheet In text.Replace(vbCr, "").Split(ChrW(12))
                 pages.Add(New List(Of String))
                 For Each line In sheet.Split(ChrW(10))
+                    Dim pic = PictureOf(line), rows = If(pic Is Nothing, 1, CInt(Math.Ceiling(PictureSize(pic).Height / 12)))
                     Do
-                        If pages(pages.Count - 1).Count = LinesPerPage Then pages.Add(New List(Of String))
+                        If pages(pages.Count - 1).Count + rows > LinesPerPage Then pages.Add(New List(Of String))
                         pages(pages.Count - 1).Add(line.Substring(0, Math.Min(90, line.Length)))
+                        pages(pages.Count - 1).AddRange(Enumerable.Repeat("", rows - 1))
                         line = line.Substring(Math.Min(90, line.Length))
                     Loop While line <> ""
                 Next
             Next
             Return pages
+        End Function
+
+        ' The image whose text fills the line, when its file holds a picture.
+        Private Function PictureOf(ByVal line As String) As Image
+            Return Images.FirstOrDefault(Function(i) i.Shown() = line AndAlso i.Picture() IsNot Nothing)
+        End Function
+
+        ' The size in points that a picture takes on a page: its own, made smaller to fit the page.
+        Private Shared Function PictureSize(ByVal part As Image) As SizeF
+            Dim pic = part.Picture(), w = pic.Width * 72.0F / pic.HorizontalResolution, h = pic.Height * 72.0F / pic.VerticalResolution
+            Dim k = Math.Min(1.0F, Math.Min(495 / w, LinesPerPage * 12 / h))
+            Return New SizeF(w * k, h * k)
         End Function
 
         ' The header or footer of a page: the first-page one on page 1 when it has text, else the primary one.
@@ -266,13 +283,19 @@ Namespace TXTextControl
             If StatusBar IsNot Nothing Then StatusBar.SetText("Page " & page & " of " & Pages)
         End Sub
 
-        Private Sub DrawPage(ByVal pages As List(Of List(Of String)), ByVal n As Integer, ByVal draw As Action(Of String, Single))
+        ' Draws the texts at their baselines, and each image's picture in place of its text.
+        Private Sub DrawPage(ByVal pages As List(Of List(Of String)), ByVal n As Integer, ByVal draw As Action(Of String, Single), ByVal picture As Action(Of Image, RectangleF))
             Dim put = Sub(s As String, y As Single)
                           If s <> "" Then draw(s.Replace(vbTab, "    "), y)
                       End Sub
             If Strip(n, True) IsNot Nothing Then put(Strip(n, True).TextFor(n), 40)
             For i = 0 To pages(n - 1).Count - 1
-                put(pages(n - 1)(i), 80 + i * 12)
+                Dim part = PictureOf(pages(n - 1)(i))
+                If part Is Nothing Then
+                    put(pages(n - 1)(i), 80 + i * 12)
+                Else
+                    picture(part, New RectangleF(New PointF(50, 70 + i * 12), PictureSize(part)))
+                End If
             Next
             If Strip(n, False) IsNot Nothing Then put(Strip(n, False).TextFor(n), 800)
         End Sub
@@ -288,7 +311,12 @@ Namespace TXTextControl
                 pdf.Options.CompressContentStreams = False
                 For n = 1 To pages.Count
                     Using g = XGraphics.FromPdfPage(pdf.AddPage())
-                        DrawPage(pages, n, Sub(s, y) g.DrawString(s, font, XBrushes.Black, 50, y))
+                        DrawPage(pages, n, Sub(s, y) g.DrawString(s, font, XBrushes.Black, 50, y),
+                                 Sub(part, r)
+                                     Using pic = XImage.FromFile(part.FileName)
+                                         g.DrawImage(pic, r.X, r.Y, r.Width, r.Height)
+                                     End Using
+                                 End Sub)
                     End Using
                 Next
                 pdf.Save(path)
@@ -322,7 +350,7 @@ Namespace TXTextControl
         Private Sub DrawSheet(ByVal g As Graphics, ByVal pages As List(Of List(Of String)), ByVal n As Integer)
             g.PageUnit = GraphicsUnit.Point
             Using f As New Font("Arial", 10)
-                DrawPage(pages, n, Sub(s, y) g.DrawString(s, f, Brushes.Black, 50, y - 10))
+                DrawPage(pages, n, Sub(s, y) g.DrawString(s, f, Brushes.Black, 50, y - 10), Sub(part, r) g.DrawImage(part.Picture(), r))
             End Using
         End Sub
 
@@ -355,11 +383,13 @@ Namespace TXTextControl
 #End Region
 
 #Region "Dialogs"
+        ' The dialog shows and takes sizes at 100 %, whatever the zoom.
         Public Function FontDialog() As DialogResult
-            Using dlg As New System.Windows.Forms.FontDialog With {.Font = If(Box.SelectionFont, Box.Font), .Color = Box.SelectionColor, .ShowColor = True}
+            Dim f = If(Box.SelectionFont, Box.Font)
+            Using dlg As New System.Windows.Forms.FontDialog With {.Font = New Font(f.FontFamily, f.Size / Box.Zoom, f.Style, f.Unit), .Color = Box.SelectionColor, .ShowColor = True}
                 FontDialog = dlg.ShowDialog(Me)
                 If FontDialog = DialogResult.OK Then
-                    Box.SelectionFont = dlg.Font
+                    Box.SelectionFont = New Font(dlg.Font.FontFamily, dlg.Font.Size * Box.Zoom, dlg.Font.Style, dlg.Font.Unit)
                     Box.SelectionColor = dlg.Color
                 End If
             End Using
@@ -406,6 +436,112 @@ Namespace TXTextControl
         End Function
 #End Region
 
+    End Class
+
+    ' The editor's RichTextBox, with what Mono's lacks: the text keeps its formatting when the handle is made,
+    ' the zoom shows the text at scaled sizes while Rtf stays at 100 %, and Rtf holds each paragraph's
+    ' alignment and characters above U+00FF as \uN?.
+    Friend Class Editor
+        Inherits RichTextBox
+        Private mZoom As Single = 1
+        Private Quiet As Boolean
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            Dim kept = If(TextLength > 0, Rtf, Nothing)
+            MyBase.OnHandleCreated(e)
+            If kept IsNot Nothing Then
+                Quiet = True
+                Rtf = kept
+                Quiet = False
+                Rescale(1, mZoom)
+            End If
+        End Sub
+
+        Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
+            If Not Quiet Then MyBase.OnSelectionChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            If Not Quiet Then MyBase.OnTextChanged(e)
+        End Sub
+
+        Friend Property Zoom As Single
+            Get
+                Return mZoom
+            End Get
+            Set(ByVal value As Single)
+                Rescale(mZoom, value)
+                mZoom = value
+            End Set
+        End Property
+
+        ' Sets each run of one font anew at its size times (to / from); in an empty text, the caret's font.
+        Friend Sub Rescale(ByVal from As Single, ByVal [to] As Single)
+            If from = [to] Then Return
+            Dim keep = New Point(SelectionStart, SelectionLength)
+            Dim runs As New List(Of KeyValuePair(Of Integer, Font))
+            Quiet = True
+            For i = 0 To TextLength - 1
+                [Select](i, 1)
+                If runs.Count = 0 OrElse Not SelectionFont.Equals(runs(runs.Count - 1).Value) Then runs.Add(New KeyValuePair(Of Integer, Font)(i, SelectionFont))
+            Next
+            If runs.Count = 0 Then runs.Add(New KeyValuePair(Of Integer, Font)(0, If(SelectionFont, Font)))
+            For k = 0 To runs.Count - 1
+                Dim f = runs(k).Value
+                [Select](runs(k).Key, If(k = runs.Count - 1, TextLength, runs(k + 1).Key) - runs(k).Key)
+                SelectionFont = New Font(f.FontFamily, CSng(Math.Round(f.Size * CDbl([to]) / from, 3)), f.Style, f.Unit)
+            Next
+            [Select](keep.X, keep.Y)
+            Quiet = False
+        End Sub
+
+        Public Shadows Property Rtf As String
+            Get
+                Rescale(mZoom, 1)
+                Dim r = MyBase.Rtf
+                Rescale(1, mZoom)
+                Return Wide(Aligned(r))
+            End Get
+            Set(ByVal value As String)
+                MyBase.Rtf = value
+            End Set
+        End Property
+
+        ' Puts \ql, \qc or \qr after \pard and each \par where the next paragraph's alignment changes, and
+        ' leaves out the \par after the last line, which Mono reads back as one more line.
+        Private Function Aligned(ByVal rtf As String) As String
+            Dim keep = New Point(SelectionStart, SelectionLength), starts As New List(Of HorizontalAlignment), at = 0
+            Quiet = True
+            For Each line In Text.Split(ChrW(10))
+                [Select](at, 0)
+                starts.Add(SelectionAlignment)
+                at += line.Length + 1
+            Next
+            [Select](keep.X, keep.Y)
+            Quiet = False
+            Dim n = -1, last = HorizontalAlignment.Left
+            Return Regex.Replace(rtf, "\\\\|\\pard?(?![a-z])", Function(m)
+                                                                  If m.Value = "\\" OrElse (m.Value = "\pard" AndAlso n >= 0) Then Return m.Value
+                                                                  n += 1
+                                                                  If n = starts.Count Then Return ""
+                                                                  If n > starts.Count OrElse starts(n) = last Then Return m.Value
+                                                                  last = starts(n)
+                                                                  Return m.Value & If(last = HorizontalAlignment.Center, "\qc ", If(last = HorizontalAlignment.Right, "\qr ", "\ql "))
+                                                              End Function)
+        End Function
+
+        ' Mono writes a character above U+00FF as \' and its hex code; each is written \uN? instead, in the text's order.
+        Private Function Wide(ByVal rtf As String) As String
+            Dim from = 0
+            For Each c In Text.Where(Function(x) AscW(x) > 255)
+                Dim code = "\'" & Hex(AscW(c)), i = rtf.IndexOf(code, from, StringComparison.Ordinal)
+                If i < 0 Then Continue For
+                Dim u = "\u" & (AscW(c) - If(AscW(c) > 32767, 65536, 0)) & "?"
+                rtf = rtf.Remove(i, code.Length).Insert(i, u)
+                from = i + u.Length
+            Next
+            Return rtf
+        End Function
     End Class
 
     Public Class InputPosition

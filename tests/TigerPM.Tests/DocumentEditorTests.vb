@@ -177,4 +177,50 @@ Public Class DocumentEditorTests
 
 #End Region
 
+#Region "What is saved and reloaded (issues 12 and 13)"
+
+    <Fact>
+    Public Sub DescriptionPanelKeepsBoldLoadedBeforeItIsShown()
+        Using f As New Form(), panel As New TigerPM.uiDescription()
+            panel.SetTextControlText("{\rtf1\ansi plain {\b bold} end\par}")
+            f.Controls.Add(panel)
+            f.Show()
+            Assert.Contains("\b bold", panel.GetTextControlText())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CentredTextAndBulletComeBackFromSaveAndLoad()
+        SetText("Title\par Item")
+        Doc.Editor.Selection.Start = 0
+        Doc.Click("itmAlignCenter")
+        Doc.Editor.Selection.Start = 6
+        Doc.Click("itmBullets")
+        Dim rtf As String = Doc.GetDocumentText()
+        Doc.ClearText()
+        Doc.SetDocumentText(rtf)
+
+        Assert.Equal("Title" & vbLf & ChrW(&H2022) & " Item", PlainText().Trim())
+        Doc.Editor.Selection.Start = 0
+        Assert.Equal(HorizontalAlignment.Center, Doc.Editor.Selection.ParagraphFormat.Alignment)
+        Doc.Editor.Selection.Start = 6
+        Assert.Equal(HorizontalAlignment.Left, Doc.Editor.Selection.ParagraphFormat.Alignment)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeAllChangesEachOccurrenceOnce()
+        SetText("wrold is a long way from wrold")
+        Using New DialogDriver(Function(f)
+                                   If f.Name <> "SpellDialog" Then Return DialogResult.OK
+                                   f.Controls.Find("txtChangeTo", True)(0).Text = "wrolds"
+                                   CType(f.Controls.Find("btnChangeAll", True)(0), Button).PerformClick()
+                                   Return DialogResult.OK
+                               End Function)
+            Doc.Click("itmSpellCheck")
+        End Using
+        Assert.Equal("wrolds is a long way from wrolds", PlainText().Trim())
+    End Sub
+
+#End Region
+
 End Class
