@@ -491,6 +491,9 @@ Namespace TXTextControl
                 [Select](runs(k).Key, If(k = runs.Count - 1, TextLength, runs(k + 1).Key) - runs(k).Key)
                 SelectionFont = New Font(f.FontFamily, CSng(Math.Round(f.Size * CDbl([to]) / from, 3)), f.Style, f.Unit)
             Next
+            ' Setting an alignment lays out all the lines anew.
+            [Select](0, 0)
+            SelectionAlignment = SelectionAlignment
             [Select](keep.X, keep.Y)
             Quiet = False
         End Sub
