@@ -313,8 +313,11 @@ Namespace TXTextControl
                     Using g = XGraphics.FromPdfPage(pdf.AddPage())
                         DrawPage(pages, n, Sub(s, y) g.DrawString(s, font, XBrushes.Black, 50, y),
                                  Sub(part, r)
-                                     Using pic = XImage.FromFile(part.FileName)
-                                         g.DrawImage(pic, r.X, r.Y, r.Width, r.Height)
+                                     Using data As New System.IO.MemoryStream()
+                                         part.Picture().Save(data, System.Drawing.Imaging.ImageFormat.Png)
+                                         Using pic = XImage.FromStream(data)
+                                             g.DrawImage(pic, r.X, r.Y, r.Width, r.Height)
+                                         End Using
                                      End Using
                                  End Sub)
                     End Using
