@@ -83,7 +83,10 @@ Namespace DevExpress.XtraBars.Ribbon
         Friend Overrides Function CreateDropDown() As ToolStripDropDown
             Dim view As New GalleryView(Gallery, True) With {.Size = New Size(280, 320)}
             Dim dropDown As New ToolStripDropDown
-            dropDown.Items.Add(New ToolStripControlHost(view) With {.AutoSize = False, .Size = view.Size})
+            Dim host As New ToolStripControlHost(view) With {.AutoSize = False, .Size = view.Size}
+            ' Mono's ToolStripControlHost leaves its control undisposed.
+            AddHandler host.Disposed, Sub() view.Dispose()
+            dropDown.Items.Add(host)
             AddHandler dropDown.Opened, Sub() RaiseEvent Popup(Me, EventArgs.Empty)
             Return dropDown
         End Function

@@ -283,7 +283,8 @@ Namespace DevExpress.XtraBars
             Gallery.MakeVisible(item)
         End Sub
 
-        ' The gallery, with a button that opens its GalleryDropDown when it has one; the drop-down goes with the panel.
+        ' The gallery, with a button that opens its GalleryDropDown when it has one. Mono's ToolStripControlHost
+        ' leaves its control undisposed: the panel, and the drop-down it opens, go with the host.
         Friend Overrides Function CreateViewCore(ByVal kind As ViewKind) As ToolStripItem
             Dim panel As New Panel With {.MinimumSize = New Size(300, 78)}
             panel.Controls.Add(New Ribbon.GalleryView(Gallery, False) With {.Dock = DockStyle.Fill})
@@ -294,7 +295,9 @@ Namespace DevExpress.XtraBars
                 AddHandler panel.Disposed, Sub() dropDown.Dispose()
                 panel.Controls.Add(button)
             End If
-            Return New ToolStripControlHost(panel) With {.AutoSize = False, .Size = New Size(300, 78)}
+            Dim host As New ToolStripControlHost(panel) With {.AutoSize = False, .Size = New Size(300, 78)}
+            AddHandler host.Disposed, Sub() panel.Dispose()
+            Return host
         End Function
 
         Private Sub RaiseItemClick(ByVal e As Ribbon.GalleryItemClickEventArgs) Implements Ribbon.IGalleryOwner.RaiseItemClick
