@@ -134,9 +134,10 @@ Namespace TXTextControl
         ' after them keeps the format that was there before.
         Public Function Add(ByVal item As T) As Boolean
             If Not item.Prepare() Then Return False
-            Dim oldColor = If(Host.Box.SelectionColor.IsEmpty, Host.Box.ForeColor, Host.Box.SelectionColor), oldFont = If(Host.Box.SelectionFont, Host.Box.Font)
+            Dim isLink = TypeOf item Is HypertextLink OrElse TypeOf item Is DocumentLink
+            Dim oldColor = If(isLink, CaretColor(), Nothing), oldFont = If(Host.Box.SelectionFont, Host.Box.Font)
             Host.Insert(item)
-            If TypeOf item Is HypertextLink OrElse TypeOf item Is DocumentLink Then
+            If isLink Then
                 Host.Box.Select(item.At, item.Span)
                 Host.Box.SelectionColor = Color.Blue
                 Host.Box.SelectionFont = New Font(oldFont, FontStyle.Underline)
@@ -145,6 +146,15 @@ Namespace TXTextControl
                 Host.Box.SelectionFont = oldFont
             End If
             Return True
+        End Function
+
+        ' Mono's SelectionColor fails where a run has no colour of its own; the box's colour stands in there.
+        Private Function CaretColor() As Color
+            Try
+                CaretColor = Host.Box.SelectionColor
+            Catch ex As NullReferenceException
+            End Try
+            If CaretColor.IsEmpty Then CaretColor = Host.Box.ForeColor
         End Function
 
         ' Inserts the item in a paragraph of its own, at textPosition or (-1) the input position.
