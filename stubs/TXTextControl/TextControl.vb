@@ -55,6 +55,7 @@ Namespace TXTextControl
         Private mViewMode As ViewMode = ViewMode.NormalView
         Private shownPage As Integer = 1
         Private printPages As List(Of List(Of String))
+        Private printAligns As List(Of List(Of HorizontalAlignment))
         Private printPage As Integer
         Private WithEvents PrintDoc As New Printing.PrintDocument
 
@@ -228,22 +229,37 @@ Namespace TXTextControl
         End Property
 
         ' The text laid out in pages: a form feed starts a page, lines are cut at 90 characters, and an
-        ' image's line is followed by empty ones for the rows its picture takes.
-        Friend Function PageTexts(ByVal text As String) As List(Of List(Of String))
-            Dim pages As New List(Of List(Of String))
-            For Each sheet In text.Replace(vbCr, "").Split(ChrW(12))
+        ' image's line is followed by empty ones for the rows its picture takes. Given aligns, it is filled
+        ' with each line's paragraph alignment, page by page.
+        Friend Function PageTexts(ByVal text As String, Optional ByVal aligns As List(Of List(Of HorizontalAlignment)) = Nothing) As List(Of List(Of String))
+            Dim pages As New List(Of List(Of String)), paragraphs = If(aligns Is Nothing, Nothing, Box.Alignments()), k = -1
+            Dim sheets = text.Replace(vbCr, "").Split(ChrW(12))
+            For sheet = 0 To sheets.Length - 1
                 pages.Add(New List(Of String))
-                For Each line In sheet.Split(ChrW(10))
-                    Dim pic = PictureOf(line), rows = If(pic Is Nothing, 1, CInt(Math.Ceiling(PictureSize(pic).Height / 12)))
+                aligns?.Add(New List(Of HorizontalAlignment))
+                Dim lines = sheets(sheet).Split(ChrW(10))
+                For j = 0 To lines.Length - 1
+                    ' A form feed starts a page, not a paragraph.
+                    If j > 0 OrElse sheet = 0 Then k += 1
+                    Dim line = lines(j), pic = PictureOf(line), rows = If(pic Is Nothing, 1, CInt(Math.Ceiling(PictureSize(pic).Height / 12)))
                     Do
-                        If pages(pages.Count - 1).Count + rows > LinesPerPage Then pages.Add(New List(Of String))
+                        If pages(pages.Count - 1).Count + rows > LinesPerPage Then
+                            pages.Add(New List(Of String))
+                            aligns?.Add(New List(Of HorizontalAlignment))
+                        End If
                         pages(pages.Count - 1).Add(line.Substring(0, Math.Min(90, line.Length)))
                         pages(pages.Count - 1).AddRange(Enumerable.Repeat("", rows - 1))
+                        aligns?(aligns.Count - 1).AddRange(Enumerable.Repeat(paragraphs(k), rows))
                         line = line.Substring(Math.Min(90, line.Length))
                     Loop While line <> ""
                 Next
             Next
             Return pages
+        End Function
+
+        ' Where a line or picture of that width starts on the page (between 50 and 545 points).
+        Private Shared Function AlignedX(ByVal width As Single, ByVal align As HorizontalAlignment) As Single
+            Return If(align = HorizontalAlignment.Center, 50 + (495 - width) / 2, If(align = HorizontalAlignment.Right, 545 - width, 50))
         End Function
 
         ' The image whose text fills the line, when its file holds a picture.
@@ -283,35 +299,36 @@ Namespace TXTextControl
             If StatusBar IsNot Nothing Then StatusBar.SetText("Page " & page & " of " & Pages)
         End Sub
 
-        ' Draws the texts at their baselines, and each image's picture in place of its text.
-        Private Sub DrawPage(ByVal pages As List(Of List(Of String)), ByVal n As Integer, ByVal draw As Action(Of String, Single), ByVal picture As Action(Of Image, RectangleF))
-            Dim put = Sub(s As String, y As Single)
-                          If s <> "" Then draw(s.Replace(vbTab, "    "), y)
+        ' Draws the texts at their baselines, aligned as their paragraphs, and each image's picture in place of its text.
+        Private Sub DrawPage(ByVal pages As List(Of List(Of String)), ByVal aligns As List(Of List(Of HorizontalAlignment)), ByVal n As Integer, ByVal draw As Action(Of String, Single, HorizontalAlignment), ByVal picture As Action(Of Image, RectangleF))
+            Dim put = Sub(s As String, y As Single, a As HorizontalAlignment)
+                          If s <> "" Then draw(s.Replace(vbTab, "    "), y, a)
                       End Sub
-            If Strip(n, True) IsNot Nothing Then put(Strip(n, True).TextFor(n), 40)
+            If Strip(n, True) IsNot Nothing Then put(Strip(n, True).TextFor(n), 40, HorizontalAlignment.Left)
             For i = 0 To pages(n - 1).Count - 1
-                Dim part = PictureOf(pages(n - 1)(i))
+                Dim part = PictureOf(pages(n - 1)(i)), a = aligns(n - 1)(i)
                 If part Is Nothing Then
-                    put(pages(n - 1)(i), 80 + i * 12)
+                    put(pages(n - 1)(i), 80 + i * 12, a)
                 Else
-                    picture(part, New RectangleF(New PointF(50, 70 + i * 12), PictureSize(part)))
+                    Dim size = PictureSize(part)
+                    picture(part, New RectangleF(New PointF(AlignedX(size.Width, a), 70 + i * 12), size))
                 End If
             Next
-            If Strip(n, False) IsNot Nothing Then put(Strip(n, False).TextFor(n), 800)
+            If Strip(n, False) IsNot Nothing Then put(Strip(n, False).TextFor(n), 800, HorizontalAlignment.Left)
         End Sub
 
         Private Sub SavePdf(ByVal path As String)
             If System.IO.Path.DirectorySeparatorChar = "/"c AndAlso GlobalFontSettings.FontResolver Is Nothing Then
                 GlobalFontSettings.FontResolver = New FontFiles()
             End If
-            Dim pages = PageTexts(Box.Text)
+            Dim aligns As New List(Of List(Of HorizontalAlignment)), pages = PageTexts(Box.Text, aligns)
             Dim font As New XFont("Arial", 10, XFontStyleEx.Regular, New XPdfFontOptions(PdfFontEncoding.WinAnsi))
             Using pdf As New PdfDocument()
                 pdf.Options.NoCompression = True
                 pdf.Options.CompressContentStreams = False
                 For n = 1 To pages.Count
                     Using g = XGraphics.FromPdfPage(pdf.AddPage())
-                        DrawPage(pages, n, Sub(s, y) g.DrawString(s, font, XBrushes.Black, 50, y),
+                        DrawPage(pages, aligns, n, Sub(s, y, a) g.DrawString(s, font, XBrushes.Black, AlignedX(CSng(g.MeasureString(s, font).Width), a), y),
                                  Sub(part, r)
                                      Using data As New System.IO.MemoryStream()
                                          part.Picture().Save(data, System.Drawing.Imaging.ImageFormat.Png)
@@ -333,7 +350,7 @@ Namespace TXTextControl
 
         ' The preview draws the pages as pictures itself: Mono's print preview needs an installed printer.
         Public Sub PrintPreview(ByVal docName As String)
-            Dim pages = PageTexts(Box.Text)
+            Dim aligns As New List(Of List(Of HorizontalAlignment)), pages = PageTexts(Box.Text, aligns)
             Using f As New Form With {.Text = docName, .Size = New Size(660, 720), .ShowInTaskbar = False}
                 Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
                 For n = 1 To pages.Count
@@ -341,7 +358,7 @@ Namespace TXTextControl
                     sheet.SetResolution(72, 72)
                     Using g = Graphics.FromImage(sheet)
                         g.Clear(Color.White)
-                        DrawSheet(g, pages, n)
+                        DrawSheet(g, pages, aligns, n)
                     End Using
                     flow.Controls.Add(New PictureBox With {.Image = sheet, .Size = sheet.Size})
                 Next
@@ -350,20 +367,21 @@ Namespace TXTextControl
             End Using
         End Sub
 
-        Private Sub DrawSheet(ByVal g As Graphics, ByVal pages As List(Of List(Of String)), ByVal n As Integer)
+        Private Sub DrawSheet(ByVal g As Graphics, ByVal pages As List(Of List(Of String)), ByVal aligns As List(Of List(Of HorizontalAlignment)), ByVal n As Integer)
             g.PageUnit = GraphicsUnit.Point
             Using f As New Font("Arial", 10)
-                DrawPage(pages, n, Sub(s, y) g.DrawString(s, f, Brushes.Black, 50, y - 10), Sub(part, r) g.DrawImage(part.Picture(), r))
+                DrawPage(pages, aligns, n, Sub(s, y, a) g.DrawString(s, f, Brushes.Black, AlignedX(g.MeasureString(s, f).Width, a), y - 10), Sub(part, r) g.DrawImage(part.Picture(), r))
             End Using
         End Sub
 
         Private Sub PrintDoc_BeginPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles PrintDoc.BeginPrint
-            printPages = PageTexts(Box.Text)
+            printAligns = New List(Of List(Of HorizontalAlignment))
+            printPages = PageTexts(Box.Text, printAligns)
             printPage = 1
         End Sub
 
         Private Sub PrintDoc_PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs) Handles PrintDoc.PrintPage
-            DrawSheet(e.Graphics, printPages, printPage)
+            DrawSheet(e.Graphics, printPages, printAligns, printPage)
             printPage += 1
             e.HasMorePages = printPage <= printPages.Count
         End Sub
@@ -516,16 +534,7 @@ Namespace TXTextControl
         ' Puts \ql, \qc or \qr after \pard and each \par where the next paragraph's alignment changes, and
         ' leaves out the \par after the last line, which Mono reads back as one more line.
         Private Function Aligned(ByVal rtf As String) As String
-            Dim keep = New Point(SelectionStart, SelectionLength), starts As New List(Of HorizontalAlignment), at = 0
-            Quiet = True
-            For Each line In Text.Split(ChrW(10))
-                [Select](at, 0)
-                starts.Add(SelectionAlignment)
-                at += line.Length + 1
-            Next
-            [Select](keep.X, keep.Y)
-            Quiet = False
-            Dim n = -1, last = HorizontalAlignment.Left
+            Dim starts = Alignments(), n = -1, last = HorizontalAlignment.Left
             Return Regex.Replace(rtf, "\\\\|\\pard?(?![a-z])", Function(m)
                                                                   If m.Value = "\\" OrElse (m.Value = "\pard" AndAlso n >= 0) Then Return m.Value
                                                                   n += 1
@@ -534,6 +543,20 @@ Namespace TXTextControl
                                                                   last = starts(n)
                                                                   Return m.Value & If(last = HorizontalAlignment.Center, "\qc ", If(last = HorizontalAlignment.Right, "\qr ", "\ql "))
                                                               End Function)
+        End Function
+
+        ' Each paragraph's alignment, in order.
+        Friend Function Alignments() As List(Of HorizontalAlignment)
+            Dim keep = New Point(SelectionStart, SelectionLength), at = 0
+            Alignments = New List(Of HorizontalAlignment)
+            Quiet = True
+            For Each line In Text.Split(ChrW(10))
+                [Select](at, 0)
+                Alignments.Add(SelectionAlignment)
+                at += line.Length + 1
+            Next
+            [Select](keep.X, keep.Y)
+            Quiet = False
         End Function
 
         ' Mono writes a character above U+00FF as \' and its hex code; each is written \uN? instead, in the text's order.
