@@ -1,7 +1,6 @@
 ' Stand-in for TX Text Control's TXTextControl.TextControl: a text editor over a RichTextBox. Page view,
 ' headers and footers, fields, tables, images, text frames and links are plain objects (Parts.vb), shown
 ' as plain text in the editor and as one-line strips above and below it; PDF is written with PDFsharp.
-Imports System.Text.RegularExpressions
 Imports PdfSharp.Drawing
 Imports PdfSharp.Fonts
 Imports PdfSharp.Pdf
@@ -535,14 +534,14 @@ Namespace TXTextControl
         ' leaves out the \par after the last line, which Mono reads back as one more line.
         Private Function Aligned(ByVal rtf As String) As String
             Dim starts = Alignments(), n = -1, last = HorizontalAlignment.Left
-            Return Regex.Replace(rtf, "\\\\|\\pard?(?![a-z])", Function(m)
-                                                                  If m.Value = "\\" OrElse (m.Value = "\pard" AndAlso n >= 0) Then Return m.Value
-                                                                  n += 1
-                                                                  If n = starts.Count Then Return ""
-                                                                  If n > starts.Count OrElse starts(n) = last Then Return m.Value
-                                                                  last = starts(n)
-                                                                  Return m.Value & If(last = HorizontalAlignment.Center, "\qc ", If(last = HorizontalAlignment.Right, "\qr ", "\ql "))
-                                                              End Function)
+            Return System.Text.RegularExpressions.Regex.Replace(rtf, "\\\\|\\pard?(?![a-z])", Function(m)
+                                                                                                If m.Value = "\\" OrElse (m.Value = "\pard" AndAlso n >= 0) Then Return m.Value
+                                                                                                n += 1
+                                                                                                If n = starts.Count Then Return ""
+                                                                                                If n > starts.Count OrElse starts(n) = last Then Return m.Value
+                                                                                                last = starts(n)
+                                                                                                Return m.Value & If(last = HorizontalAlignment.Center, "\qc ", If(last = HorizontalAlignment.Right, "\qr ", "\ql "))
+                                                                                            End Function)
         End Function
 
         ' Each paragraph's alignment, in order.
