@@ -92,12 +92,13 @@ Public Class ActivationData
             sqlCon.ConnectionString = GetConnectionString()
             Dim assem As Assembly = Assembly.GetExecutingAssembly()
 
-            Dim SqlCreate As TextReader = New StreamReader(assem.GetManifestResourceStream("CreateDatabase.sql"))
+            Using SqlCreate As TextReader = New StreamReader(assem.GetManifestResourceStream("CreateDatabase.sql"))
 
-            FbConnection.CreateDatabase(sqlCon.ToString(), 4096, True, True)
-            If Not RunScript(SqlCreate) Then
-                Throw New Exception("Tables were not created successfully.")
-            End If
+                FbConnection.CreateDatabase(sqlCon.ToString(), 4096, True, True)
+                If Not RunScript(SqlCreate) Then
+                    Throw New Exception("Tables were not created successfully.")
+                End If
+            End Using
 
             Return True
         Catch ex As Exception

@@ -22,24 +22,25 @@ Public Class Encrypt
         Dim UTF8 As New UTF8Encoding
         Dim inputInBytes() As Byte = UTF8.GetBytes(plainText)
 
-        ' Create the necessary encryption objects.
-        Dim TripleDES As New TripleDESCryptoServiceProvider
-        Dim Denc As ICryptoTransform = TripleDES.CreateEncryptor(key, iv)
-        Dim mstream As New MemoryStream
-        Dim cstream As New CryptoStream(mstream, Denc, CryptoStreamMode.Write)
+        ' Create the necessary encryption objects; they are disposed on leaving.
+        Using TripleDES As New TripleDESCryptoServiceProvider, Denc As ICryptoTransform = TripleDES.CreateEncryptor(key, iv)
+            Dim mstream As New MemoryStream
+            Using cstream As New CryptoStream(mstream, Denc, CryptoStreamMode.Write)
 
-        ' Encrypt the byte array.
-        cstream.Write(inputInBytes, 0, inputInBytes.Length)
-        cstream.FlushFinalBlock()
-        mstream.Position = 0
+                ' Encrypt the byte array.
+                cstream.Write(inputInBytes, 0, inputInBytes.Length)
+                cstream.FlushFinalBlock()
+                mstream.Position = 0
 
-        ' Copy the encrypted bytes to a new byte array
-        Dim encryptedBytes(CInt(mstream.Length - 1)) As Byte
-        mstream.Read(encryptedBytes, 0, CInt(mstream.Length))
-        cstream.Close()
+                ' Copy the encrypted bytes to a new byte array
+                Dim encryptedBytes(CInt(mstream.Length - 1)) As Byte
+                mstream.Read(encryptedBytes, 0, CInt(mstream.Length))
+                cstream.Close()
 
-        'Return the byte array
-        Return encryptedBytes
+                'Return the byte array
+                Return encryptedBytes
+            End Using
+        End Using
     End Function
 
     ' Decrypt an array of bytes and return whethere it is a string.
@@ -52,26 +53,27 @@ Public Class Encrypt
 
         ' Create all of the required decryption objects.
         Dim UTF8 As New UTF8Encoding
-        Dim TripleDES As New TripleDESCryptoServiceProvider
-        Dim Denc As ICryptoTransform = TripleDES.CreateDecryptor(key, iv)
-        Dim mstream As New MemoryStream
-        Dim cstream As New CryptoStream(mstream, Denc, CryptoStreamMode.Write)
+        Using TripleDES As New TripleDESCryptoServiceProvider, Denc As ICryptoTransform = TripleDES.CreateDecryptor(key, iv)
+            Dim mstream As New MemoryStream
+            Using cstream As New CryptoStream(mstream, Denc, CryptoStreamMode.Write)
 
-        ' Decrypt the bytes passed to the method.
-        cstream.Write(inputInBytes, 0, inputInBytes.Length)
-        cstream.FlushFinalBlock()
-        mstream.Position = 0
+                ' Decrypt the bytes passed to the method.
+                cstream.Write(inputInBytes, 0, inputInBytes.Length)
+                cstream.FlushFinalBlock()
+                mstream.Position = 0
 
-        ' Copy the decrypted bytes to the decryptedBytes() array.
-        Dim decryptedBytes(CInt(mstream.Length - 1)) As Byte
-        mstream.Read(decryptedBytes, 0, CInt(mstream.Length))
-        cstream.Close()
+                ' Copy the decrypted bytes to the decryptedBytes() array.
+                Dim decryptedBytes(CInt(mstream.Length - 1)) As Byte
+                mstream.Read(decryptedBytes, 0, CInt(mstream.Length))
+                cstream.Close()
 
-        ' Convert the decrypted bytes to a string and then return that
-        ' string to the calling method, we need to create an object to
-        ' work with UTF8 Encoding.
-        UTF8 = New UTF8Encoding
-        Return UTF8.GetString(decryptedBytes)
+                ' Convert the decrypted bytes to a string and then return that
+                ' string to the calling method, we need to create an object to
+                ' work with UTF8 Encoding.
+                UTF8 = New UTF8Encoding
+                Return UTF8.GetString(decryptedBytes)
+            End Using
+        End Using
 
     End Function
 End Class
