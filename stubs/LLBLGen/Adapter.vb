@@ -146,7 +146,9 @@ Namespace SD.LLBLGen.Pro.ORMSupportClasses
             _containingEntityFieldName = fieldName
         End Sub
 
+        ''' <summary>An entity already held is not added again.</summary>
         Protected Overrides Sub InsertItem(index As Integer, item As TEntity)
+            If Contains(item) Then Return
             MyBase.InsertItem(index, item)
             If _containingEntity IsNot Nothing Then item.SetRelatedEntity(_containingEntity, _containingEntityFieldName)
         End Sub
@@ -246,8 +248,8 @@ Namespace SD.LLBLGen.Pro.ORMSupportClasses
 
         Public Property ConnectionString As String
         Public Property KeepConnectionOpen As Boolean
-        ''' <summary>Seconds a command may run; 0 or less leaves the provider's default.</summary>
-        Public Property CommandTimeOut As Integer
+        ''' <summary>Seconds a command may run, handed to each command; 0 waits without limit.</summary>
+        Public Property CommandTimeOut As Integer = 30
 
         Public ReadOnly Property IsTransactionInProgress As Boolean
             Get
@@ -355,7 +357,7 @@ Namespace SD.LLBLGen.Pro.ORMSupportClasses
             Try
                 Using command As IDbCommand = _connection.CreateCommand()
                     command.Transaction = _physicalTransaction
-                    If CommandTimeOut > 0 Then command.CommandTimeout = CommandTimeOut
+                    command.CommandTimeout = CommandTimeOut
                     Return action(command)
                 End Using
             Finally

@@ -1,4 +1,4 @@
-Imports System.Resources
+Imports System.Reflection
 Imports FirebirdSql.Data.FirebirdClient
 Imports FirebirdSql.Data.Isql
 Imports SD.LLBLGen.Pro.ORMSupportClasses
@@ -18,8 +18,9 @@ Public Class BrandingDataTests
         Dim connectionString As String = ConfigFileHelper.ReadConnectionStringFromConfig(DataAccessAdapter.ConnectionStringKeyName)
         FbConnection.ClearAllPools()
         FbConnection.CreateDatabase(connectionString, 4096, True, True)
-        ' My.Resources.CreateDatabase is Friend to 001: read it through the same resource manager.
-        Dim script As New FbScript(New ResourceManager("Resources", GetType(DataAccessAdapter).Assembly).GetString("CreateDatabase"))
+        ' My.Resources.CreateDatabase is Friend to 001: read through its property by reflection.
+        Dim resources As Type = GetType(DataAccessAdapter).Assembly.GetType("AlneLio.Rebrander.Data.My.Resources.Resources")
+        Dim script As New FbScript(CStr(resources.GetProperty("CreateDatabase", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)))
         script.Parse()
         Using connection As New FbConnection(connectionString)
             Dim batch As New FbBatchExecution(connection)
@@ -48,6 +49,17 @@ Public Class BrandingDataTests
         Assert.Empty(fetched.Iconimage)
         Assert.Equal(New Byte() {1, 2, 3}, Assert.Single(fetched.Banner).Bannerimage)
         Assert.Equal("http://example.invalid", Assert.Single(Assert.Single(all).Banner).Bannerurl)
+    End Sub
+
+    <Fact>
+    Public Sub BannerGivenItsOwnSoftwareAgainStaysInItsBanners()
+        Dim software As New SoftwareEntity() With {.Softwareid = 7}
+        Dim banner As New BannerEntity()
+        banner.Software_ = software
+        ' As the product's side and prefetch paths link it again.
+        banner.SetRelatedEntity(software, "Software_")
+        Assert.Same(banner, Assert.Single(software.Banner))
+        Assert.Equal(7, banner.Software)
     End Sub
 
     <Fact>

@@ -192,7 +192,12 @@ Namespace DatabaseSpecific
 
 			' Each result set becomes a table in dataSetToFill. With no table mappings, ADO.NET
 			' names them Table, Table1 and so on.
-			selectAdapter.Fill(dataSetToFill)
+			Try
+				selectAdapter.Fill(dataSetToFill)
+			Finally
+				selectAdapter.Dispose()
+				command.Dispose()
+			End Try
 			return True
 		End Function
 
@@ -339,7 +344,7 @@ Namespace DatabaseSpecific
 			Me.ConnectionString = connectionString
 
 			Me.KeepConnectionOpen = keepConnectionOpen
-			Me.CommandTimeOut = -1
+			Me.CommandTimeOut = 30
 		End Sub
 
 		''' <summary>

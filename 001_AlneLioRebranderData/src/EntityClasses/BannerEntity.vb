@@ -361,8 +361,9 @@ Namespace EntityClasses
 		''' <summary>setups the sync logic for member _software_</summary>
 		''' <param name="relatedEntity">Instance to set as the related entity of type entityType</param>
 		Private Sub SetupSyncSoftware_(ByVal relatedEntity As IEntity2)
-			' Detaching first signals the old product and removes its handlers before the new one
-			' is assigned.
+			' The product already linked stays as it is. Otherwise detaching first signals the old
+			' product and removes its handlers before the new one is assigned.
+			If _software_ Is relatedEntity Then Return
 			DesetupSyncSoftware_(True, True)
 			_software_ = CType(relatedEntity, SoftwareEntity)
 			MyBase.PerformSetupSyncRelatedEntity(_software_, AddressOf OnSoftware_PropertyChanged, "Software_", BannerEntity.Relations.SoftwareEntityUsingSoftware, True, New String() {})
