@@ -46,7 +46,7 @@ Public Class Database
     End Function
     Public Shared Function CloseAllConnections() As Boolean
         FbConnection.ClearAllPools()
-
+        Return True
     End Function
     Public Shared Function GetDataPath() As String
         Return DataPath
@@ -93,23 +93,25 @@ Public Class Database
             Dim ass As Assembly = System.Reflection.Assembly.GetExecutingAssembly
             ' The resource name must match the embedded script. If it is missing,
             ' GetManifestResourceStream returns Nothing and the StreamReader constructor throws.
-            Dim s As TextReader = New StreamReader(ass.GetManifestResourceStream("CreateDatabase.sql"))
+            ' The reader and its resource stream are closed on leaving, also on failure.
+            Using s As TextReader = New StreamReader(ass.GetManifestResourceStream("CreateDatabase.sql"))
 
-            ' Creates the file with a 4096-byte page size; the last argument allows an existing
-            ' file to be overwritten.
-            FbConnection.CreateDatabase(GetConnectionString, 4096, True, True)
+                ' Creates the file at Path with a 4096-byte page size; the last argument allows an
+                ' existing file to be overwritten. RunScript reads the same builder.
+                GetConnectionString()
+                sqlCon.Database = Path
+                FbConnection.CreateDatabase(sqlCon.ToString, 4096, True, True)
 
-            ' RunScript reports its own errors and returns False, so a script failure ends here as
-            ' False rather than as an exception.
-            If Not RunScript(s) Then
-                s = Nothing
-                ClearAllPools()
-                Return False
+                ' RunScript reports its own errors and returns False, so a script failure ends here as
+                ' False rather than as an exception.
+                If Not RunScript(s) Then
+                    ClearAllPools()
+                    Return False
 
-            End If
+                End If
 
-            s = Nothing
-            Return True
+                Return True
+            End Using
 
         Catch ex As Exception
 

@@ -145,7 +145,8 @@ Namespace SD.LLBLGen.Pro.ORMSupportClasses
         ''' <summary>0 for no limit.</summary>
         Public Property MaxNumberOfItemsToReturn As Long
         Public Property SortClauses As ISortExpression
-        Public Property DoNotPerformAddIfPresent As Boolean
+        ''' <summary>When True (the default), an entity already held is not added again.</summary>
+        Public Property DoNotPerformAddIfPresent As Boolean = True
         Public Property IsReadOnly As Boolean
         Public Property Capacity As Integer
         Public Property ConcurrencyPredicateFactoryToUse As IConcurrencyPredicateFactory

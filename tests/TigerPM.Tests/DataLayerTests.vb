@@ -42,6 +42,18 @@ Public Class DataLayerTests
     End Sub
 
     <Fact>
+    Public Sub TaskGivenItsOwnProjectAgainStaysInItsTasks()
+        Dim project As New ProjectEntity() With {.Projectname = "House"}
+        project.Save(True)
+        Dim task As New ProjecttaskEntity()
+        task.Project = project
+        ' As the project's side and prefetch paths link it again.
+        task.SetRelatedEntity(project, "Project")
+        Assert.Same(task, Assert.Single(project.Projecttask))
+        Assert.Equal(project.Projectid, task.Projectid)
+    End Sub
+
+    <Fact>
     Public Sub EditedProjectIsUpdatedNotDuplicated()
         Dim project As New ProjectEntity() With {.Projectname = "Old"}
         project.Save(True)

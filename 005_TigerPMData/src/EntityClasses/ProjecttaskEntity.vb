@@ -503,8 +503,9 @@ Namespace EntityClasses
 		''' <summary>setups the sync logic for member _project</summary>
 		''' <param name="relatedEntity">Instance to set as the related entity of type entityType</param>
 		Private Sub SetupSyncProject(ByVal relatedEntity As IEntity)
-			' Unlinks any previous project first, telling it and resetting Projectid, so the old
-			' project is not left linked to this task.
+			' The project already linked stays as it is. Otherwise any previous project is unlinked
+			' first, telling it and resetting Projectid, so it is not left linked to this task.
+			If Me._project Is relatedEntity Then Return
 			DesetupSyncProject(true, true)
 			Me._project = DirectCast(relatedEntity, ProjectEntity)
 			' _alreadyFetchedProject is passed on as the fetched state of the newly linked
