@@ -93,9 +93,18 @@ Public Class ParagraphCollection
     End Sub
 
     Protected Overrides Sub RemoveSortCore()
-        ' Restores the first-sort snapshot, which is kept; items added or removed since then are
-        ' not reflected.
+        ' Restores the unsorted order of the first-sort snapshot: items removed since then stay out
+        ' and items added since then follow. The next sort takes a new snapshot; with no sort there
+        ' is nothing to restore.
+        If m_OriginalList Is Nothing Then Return
+        For Each o As Object In New ArrayList(m_OriginalList)
+            If Not Me.Items.Contains(o) Then m_OriginalList.Remove(o)
+        Next
+        For Each o As Object In Me.Items
+            If Not m_OriginalList.Contains(o) Then m_OriginalList.Add(o)
+        Next
         ResetList(m_OriginalList)
+        m_OriginalList = Nothing
         m_SortDirection = ListSortDirection.Ascending
         m_SortProperty = Nothing
     End Sub

@@ -136,6 +136,7 @@ Public Class frmDocument
                 ' Symbol fonts are drawn in the default font instead, so their names stay
                 ' readable, and they are marked in the description.
                 If ControlUtils.IsSymbolFont(CType(item.Tag, Font)) Then
+                    CType(item.Tag, Font).Dispose()
                     item.Tag = New Font(DevExpress.Utils.AppearanceObject.DefaultFont.FontFamily, 9)
                     item.Description += " (Symbol Font)"
                 End If
@@ -806,10 +807,12 @@ Public Class frmDocument
         If FileHandler1.DocumentDirty Then
             Dim ret As DialogResult = MessageBox.Show("Save changes to " + Me.Text + "?", _
                    "Question", MessageBoxButtons.YesNoCancel)
-            ' Only a Yes answer saves before the open dialog is shown.
+            ' Only a Yes answer saves before the open dialog is shown; Cancel keeps the document
+            ' and opens nothing.
             If ret = DialogResult.Yes Then
                 FileHandler1.FileSave()
             End If
+            If ret = DialogResult.Cancel Then Return
 
 
         End If
@@ -934,10 +937,11 @@ Public Class frmDocument
     End Sub
 
     Private Sub itmTableInsert_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmTableInsert.ItemClick
-        ' The insert-table dialog works directly on this editor.
+        ' The insert-table dialog works directly on this editor and is disposed once it closes.
         Dim dlg As New dlgInsertTable()
         dlg.tx = TextControl
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     Private Sub itmTableRowAbove_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmTableRowAbove.ItemClick
@@ -1043,9 +1047,8 @@ Public Class frmDocument
             resultFind = TextControl.Find(SpellCheck.CheckWord, findStart, FindOptions.MatchCase)
             While (resultFind <> -1)
                 TextControl.Selection.Text = SpellCheck.DialogChangedWord
-                ' The search resumes past the text just written, measured by the selection length
-                ' after replacement.
-                findStart = resultFind + TextControl.Selection.Length
+                ' The search resumes past the text just written, measured by the corrected word.
+                findStart = resultFind + SpellCheck.DialogChangedWord.Length
                 resultFind = TextControl.Find(SpellCheck.CheckWord, findStart, FindOptions.MatchCase)
             End While
             ChangeAllFlag = False

@@ -41,9 +41,7 @@ Namespace TXTextControl
                 Return Box.SelectedText
             End Get
             Set(ByVal value As String)
-                Dim at = Box.SelectionStart, replacing = Box.SelectionLength > 0
                 Box.SelectedText = value
-                If replacing Then Box.Select(at, Box.SelectionStart - at)
             End Set
         End Property
 

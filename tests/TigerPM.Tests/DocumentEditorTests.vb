@@ -1,3 +1,4 @@
+Imports System.ComponentModel
 Imports System.IO
 Imports TXTextControl
 
@@ -206,6 +207,40 @@ Public Class DocumentEditorTests
         Doc.Editor.Selection.Start = 6
         Assert.Equal(HorizontalAlignment.Left, Doc.Editor.Selection.ParagraphFormat.Alignment)
     End Sub
+
+    <Fact>
+    Public Sub CancelAtTheSaveQuestionOpensNothing()
+        Doc.Editor.Selection.Text = "Unsaved"
+        Using driver As New DialogDriver(Function(f) DialogResult.Cancel)
+            Doc.Click("itmOpen")
+            Assert.Equal({"Question"}, driver.Captions)
+        End Using
+        Assert.Equal("Unsaved", PlainText().Trim())
+    End Sub
+
+    <Fact>
+    Public Sub ParagraphsAddedOrRemovedWhileSortedStayThatWayWhenTheSortIsRemoved()
+        Dim list As New AlneLio.TigerDoc.ParagraphCollection()
+        Dim sorted As IBindingList = list
+        sorted.RemoveSort()
+        Dim first As New Numbered With {.Number = 2}, second As New Numbered With {.Number = 1}, added As New Numbered With {.Number = 0}
+        list.Add(first)
+        list.Add(second)
+        sorted.ApplySort(TypeDescriptor.GetProperties(GetType(Numbered))("Number"), ListSortDirection.Ascending)
+        list.Remove(first)
+        list.Add(added)
+        sorted.RemoveSort()
+        Assert.Equal(New AlneLio.TigerDoc.Paragraph() {second, added}, list)
+        list.Add(first)
+        sorted.ApplySort(TypeDescriptor.GetProperties(GetType(Numbered))("Number"), ListSortDirection.Descending)
+        sorted.RemoveSort()
+        Assert.Equal(New AlneLio.TigerDoc.Paragraph() {second, added, first}, list)
+    End Sub
+
+    Private Class Numbered
+        Inherits AlneLio.TigerDoc.Paragraph
+        Public Property Number As Integer
+    End Class
 
     <Fact>
     Public Sub ChangeAllChangesEachOccurrenceOnce()
