@@ -21,7 +21,9 @@ Public Class TigerProjectManager
         '----------------------------------------------------------------------------------
         'The program ends unless the activation check passes.
         If Not New Activation().CheckActivationStatus(AlneLio.Company.EntityClasses.ModuleEntity.ModuleTypes.TigerPM) Then Exit Sub
-        Application.Run(New frmMain())
+        ' A failed startup step shows its error and closes (disposes) frmMain before it is shown.
+        Dim main As New frmMain()
+        If Not main.IsDisposed Then Application.Run(main)
     End Sub
 
 

@@ -68,6 +68,8 @@ Public Class dlgProject
 #Region "Save Project to the database"
     Private Sub Save()
         Try
+            ' A dialog opened with no project saves the fields as a new one.
+            If Project Is Nothing Then Project = New ProjectEntity()
             With UiProjectDetail1
                 Project.Projectbudgetcost = .ProjectBudget
                 Project.Projectname = .ProjectName
@@ -120,8 +122,8 @@ Public Class dlgProject
 
     Private Sub itmRefresh_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmRefresh.ItemClick
         ' Reloads from the in-memory entity, not from the database. Unsaved edits to the detail
-        ' fields are lost.
-        SetFields()
+        ' fields are lost. With no project there is nothing to reload.
+        If Project Is Nothing = False Then SetFields()
     End Sub
 
     Private Sub itmSave_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmSave.ItemClick

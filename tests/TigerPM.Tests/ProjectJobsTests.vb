@@ -68,6 +68,19 @@ Public Class ProjectJobsTests
     End Sub
 
     <Fact>
+    Public Sub DialogOpenedWithNoProjectRefreshesAndSavesANewOne()
+        Using dialog As New dlgProject(Nothing)
+            dialog.Show()
+            MainWindowTests.Click(dialog, "itmRefresh")
+            MainWindowTests.Find(Of uiProjectDetail)(dialog, "UiProjectDetail1").ProjectName = "Shed"
+            Using New DialogDriver(Function(f) DialogResult.OK)
+                MainWindowTests.Click(dialog, "itmSave")
+            End Using
+        End Using
+        Assert.Equal("Shed", Assert.Single(StoredProjects()).Projectname)
+    End Sub
+
+    <Fact>
     Public Sub OpenedProjectShowsItsFieldsAndItsEditsAreStored()
         StoredProject("House")
         Using main As frmMain = MainWindowTests.NewMain()
