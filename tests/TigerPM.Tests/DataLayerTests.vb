@@ -42,6 +42,17 @@ Public Class DataLayerTests
     End Sub
 
     <Fact>
+    Public Sub DatabaseCreatedForAFolderIsMadeInThatFolder()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "tigerpm-folder")
+        Dim made As String = folder & "\" & Database.DatabaseName
+        Directory.CreateDirectory(folder)
+        Assert.True(Database.CreateDatabase(folder))
+        Database.ClearAllPools()
+        Assert.True(File.Exists(made))
+        File.Delete(made)
+    End Sub
+
+    <Fact>
     Public Sub TaskGivenItsOwnProjectAgainStaysInItsTasks()
         Dim project As New ProjectEntity() With {.Projectname = "House"}
         project.Save(True)
