@@ -135,7 +135,7 @@ Namespace TXTextControl
         Public Function Add(ByVal item As T) As Boolean
             If Not item.Prepare() Then Return False
             Dim isLink = TypeOf item Is HypertextLink OrElse TypeOf item Is DocumentLink
-            Dim oldColor = If(isLink, CaretColor(), Nothing), oldFont = If(Host.Box.SelectionFont, Host.Box.Font)
+            Dim oldColor = If(isLink, CaretColor(), Nothing), oldFont = If(isLink, CaretFont(), Nothing)
             Host.Insert(item)
             If isLink Then
                 Host.Box.Select(item.At, item.Span)
@@ -155,6 +155,15 @@ Namespace TXTextControl
             Catch ex As NullReferenceException
             End Try
             If CaretColor.IsEmpty Then CaretColor = Host.Box.ForeColor
+        End Function
+
+        ' Mono's SelectionFont fails the same way (seen at the end of the text); the box's font stands in.
+        Private Function CaretFont() As Font
+            Try
+                CaretFont = Host.Box.SelectionFont
+            Catch ex As NullReferenceException
+            End Try
+            If CaretFont Is Nothing Then CaretFont = Host.Box.Font
         End Function
 
         ' Inserts the item in a paragraph of its own, at textPosition or (-1) the input position.
