@@ -98,15 +98,15 @@ Public Class frmMain
     Private Sub itmChartProjectBudget_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmChartProjectBudget.ItemClick
         ' With no projects loaded, nothing opens and no message is shown.
         If UiProjects1.ProjectCollection1.Count = 0 Then Exit Sub
-        Dim Obj As New dlgProjectBudgetChart
-        Obj.Projects = UiProjects1.ProjectCollection1
-        Obj.Show()
+        Dim chartDialog As New dlgProjectBudgetChart
+        chartDialog.Projects = UiProjects1.ProjectCollection1
+        chartDialog.Show()
     End Sub
     Private Sub itmChartProjectTimeline_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmChartProjectTimeline.ItemClick
         If UiProjects1.ProjectCollection1.Count = 0 Then Exit Sub
-        Dim Obj As New dlgProjectGantChart
-        Obj.Projects = UiProjects1.ProjectCollection1
-        Obj.Show()
+        Dim chartDialog As New dlgProjectGantChart
+        chartDialog.Projects = UiProjects1.ProjectCollection1
+        chartDialog.Show()
     End Sub
     Private Sub itmChartTasksBudget_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmChartTasksBudget.ItemClick
         ' With no project selected, nothing opens and no message is shown.
@@ -114,10 +114,10 @@ Public Class frmMain
         ' A failed fetch shows the error text instead of letting it escape the click handler.
         Try
             Dim Chart As New dlgTaskBudgetChart
-            Dim Obj As New ProjectEntity
-            Obj.FetchUsingPK(UiProjects1.GetSelectedProject.Projectid) 'Load the tasks from the db
+            Dim project As New ProjectEntity
+            project.FetchUsingPK(UiProjects1.GetSelectedProject.Projectid) 'Load the tasks from the db
 
-            Chart.Tasks = Obj.Projecttask
+            Chart.Tasks = project.Projecttask
             Chart.Show()
         Catch ex As Exception
             XtraMessageBox.Show(ex.ToString, "Error Loading Chart")
@@ -129,10 +129,10 @@ Public Class frmMain
         If UiProjects1.GetSelectedProject Is Nothing Then Exit Sub
         Try
             Dim Chart As New dlgTaskTimeChart
-            Dim Obj As New ProjectEntity
-            Obj.FetchUsingPK(UiProjects1.GetSelectedProject.Projectid) 'Load the tasks from the db
+            Dim project As New ProjectEntity
+            project.FetchUsingPK(UiProjects1.GetSelectedProject.Projectid) 'Load the tasks from the db
 
-            Chart.Tasks = Obj.Projecttask
+            Chart.Tasks = project.Projecttask
             Chart.Show()
         Catch ex As Exception
             XtraMessageBox.Show(ex.ToString, "Error Loading Chart")
