@@ -202,8 +202,7 @@ Public Class uiProjectSchedule : Inherits DevExpress.XtraEditors.XtraUserControl
 
         ' Resources are bound to ProjectCollection1, so the row behind a resource is a
         ' ProjectEntity.
-        Dim selectedProject As ProjectEntity = CType(SchedulerControl1.SelectedResource.GetRow(SchedulerStorage1), ProjectEntity)
-        Return selectedProject
+        Return CType(SchedulerControl1.SelectedResource.GetRow(SchedulerStorage1), ProjectEntity)
 
     End Function
     Public Function GetSelectedProjectTask() As TigerPM.Data.EntityClasses.ProjecttaskEntity
@@ -214,8 +213,7 @@ Public Class uiProjectSchedule : Inherits DevExpress.XtraEditors.XtraUserControl
 
         ' This reads the field kept by SelectionChanged, which holds only the first selected
         ' appointment.
-        Dim selectedProjecttask As ProjecttaskEntity = CType(SelectedAppointment.GetRow(SchedulerStorage1), ProjecttaskEntity)
-        Return selectedProjecttask
+        Return CType(SelectedAppointment.GetRow(SchedulerStorage1), ProjecttaskEntity)
 
     End Function
 
