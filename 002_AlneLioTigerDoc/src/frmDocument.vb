@@ -71,15 +71,15 @@ Public Class frmDocument
         Return documentText
     End Function
     Public Function GetDocumentBytes() As Byte()
-        Dim text As Byte()
-        TextControl.Save(text, BinaryStreamType.RichTextFormat)
-        Return text
+        Dim documentBytes As Byte()
+        TextControl.Save(documentBytes, BinaryStreamType.RichTextFormat)
+        Return documentBytes
     End Function
-    Public Sub SetDocumentBytes(ByVal text As Byte())
+    Public Sub SetDocumentBytes(ByVal bytes As Byte())
         ' An empty array leaves the content unchanged. The array must not be Nothing, because its
         ' Length is read.
-        If text.Length > 0 Then
-            TextControl.Load(text, BinaryStreamType.RichTextFormat)
+        If bytes.Length > 0 Then
+            TextControl.Load(bytes, BinaryStreamType.RichTextFormat)
         End If
     End Sub
     Public Sub ClearText()
@@ -89,11 +89,11 @@ Public Class frmDocument
 
 #Region "ColorFonts"
 
-    Private cp As ColorPopup
+    Private colorPopup As ColorPopup
 
     Private Sub CreateColorPopup(ByVal container As PopupControlContainer)
         ' The popup is built over the designer's container and needs this form as its owner.
-        cp = New ColorPopup(container, Me)
+        colorPopup = New ColorPopup(container, Me)
     End Sub
     ''' <summary>
     ''' This returns a preview bitmap of the font showing "Aa". If the font cannot be created or
@@ -262,10 +262,10 @@ Public Class frmDocument
         If TextControl Is Nothing Then
             Return
         End If
-        ' cp.ResultColor is shared by the text and background color commands, so it always holds
-        ' the last color applied by either.
-        cp.ResultColor = color
-        TextControl.Selection.ForeColor = cp.ResultColor
+        ' colorPopup.ResultColor is shared by the text and background color commands, so it always
+        ' holds the last color applied by either.
+        colorPopup.ResultColor = color
+        TextControl.Selection.ForeColor = colorPopup.ResultColor
         If (Not item Is Nothing) Then
             Me.CurrentColorItem = item
         End If
@@ -274,8 +274,8 @@ Public Class frmDocument
         If TextControl Is Nothing Then
             Return
         End If
-        cp.ResultColor = color
-        TextControl.Selection.TextBackColor = cp.ResultColor
+        colorPopup.ResultColor = color
+        TextControl.Selection.TextBackColor = colorPopup.ResultColor
     End Sub
     Private Sub gddFontColor_Gallery_ItemClick(ByVal sender As Object, ByVal e As GalleryItemClickEventArgs) Handles gddFontColor.GalleryItemClick
         Me.SetFontColor(CType(e.Item.Tag, Color), e.Item)
@@ -578,9 +578,9 @@ Public Class frmDocument
     End Sub
 
     Private Sub itmFooter_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmFooter.ItemClick
-        Dim frmHeader As New dlgHeaderFooter
-        frmHeader.Text = "Footer"
-        If frmHeader.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        Dim frmFooter As New dlgHeaderFooter
+        frmFooter.Text = "Footer"
+        If frmFooter.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If TextControl.HeadersAndFooters.Count = 0 Then
                 TextControl.HeadersAndFooters.Add(HeaderFooterType.All)
             End If
@@ -588,19 +588,19 @@ Public Class frmDocument
             If TextControl.InputPosition.Page = 1 Then
                 With TextControl.HeadersAndFooters.GetItem(HeaderFooterType.FirstFooter)
                     .Activate()
-                    .Selection.Text = frmHeader.txtHeaderFooter.Text
+                    .Selection.Text = frmFooter.txtHeaderFooter.Text
                     .Deactivate()
                 End With
             Else
                 With TextControl.HeadersAndFooters.GetItem(HeaderFooterType.PrimaryFooter)
                     .Activate()
-                    .Selection.Text = frmHeader.txtHeaderFooter.Text
+                    .Selection.Text = frmFooter.txtHeaderFooter.Text
                     .Deactivate()
                 End With
 
             End If
         End If
-        frmHeader.Dispose()
+        frmFooter.Dispose()
     End Sub
     Private Sub itmInsertPage_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles itmInsertPage.ItemClick
         ' A form feed character inserts a page break at the caret.
@@ -805,14 +805,14 @@ Public Class frmDocument
     End Sub
     Public Sub OpenFile()
         If FileHandler1.DocumentDirty Then
-            Dim ret As DialogResult = MessageBox.Show("Save changes to " + Me.Text + "?", _
+            Dim answer As DialogResult = MessageBox.Show("Save changes to " + Me.Text + "?", _
                    "Question", MessageBoxButtons.YesNoCancel)
             ' Only a Yes answer saves before the open dialog is shown; Cancel keeps the document
             ' and opens nothing.
-            If ret = DialogResult.Yes Then
+            If answer = DialogResult.Yes Then
                 FileHandler1.FileSave()
             End If
-            If ret = DialogResult.Cancel Then Return
+            If answer = DialogResult.Cancel Then Return
 
 
         End If
