@@ -172,11 +172,11 @@ Public Class frmDocument
     Private Sub gddFont_Gallery_CustomDrawItemText(ByVal sender As Object, ByVal e As GalleryItemCustomDrawEventArgs) Handles gddFont.GalleryCustomDrawItemText
         ' Drawing is taken over for each item. The description uses the theme appearance, while
         ' the caption is drawn in the item's own font, which InitFont stores in Tag.
-        Dim viewinfo As GalleryItemViewInfo = CType(IIf(TypeOf e.ItemInfo Is GalleryItemViewInfo, e.ItemInfo, Nothing), GalleryItemViewInfo)
+        Dim viewinfo As GalleryItemViewInfo = TryCast(e.ItemInfo, GalleryItemViewInfo)
         viewinfo.PaintAppearance.ItemDescription.DrawString(e.Cache, e.Item.Description, viewinfo.DescriptionBounds)
         ' The caption appearance is cloned so that setting a per-item font does not change the
         ' shared paint appearance.
-        Dim itemCaptionAppearance As AppearanceObject = CType(IIf(TypeOf viewinfo.PaintAppearance.ItemCaption.Clone() Is AppearanceObject, viewinfo.PaintAppearance.ItemCaption.Clone(), Nothing), AppearanceObject)
+        Dim itemCaptionAppearance As AppearanceObject = TryCast(viewinfo.PaintAppearance.ItemCaption.Clone(), AppearanceObject)
         itemCaptionAppearance.Font = CType(e.Item.Tag, Font)
         Dim rectF As RectangleF = New RectangleF(viewinfo.CaptionBounds.X, viewinfo.CaptionBounds.Y, viewinfo.CaptionBounds.Width, viewinfo.CaptionBounds.Height)
         e.Cache.Graphics.DrawString(e.Item.Caption, itemCaptionAppearance.Font, itemCaptionAppearance.GetForeBrush(e.Cache), rectF)
