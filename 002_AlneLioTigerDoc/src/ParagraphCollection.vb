@@ -36,8 +36,8 @@ Public Class ParagraphCollection
         ClearItems()
 
         For Each o As Object In NewList
-            Dim std As Paragraph = o
-            Add(std)
+            Dim paragraph As Paragraph = o
+            Add(paragraph)
         Next
     End Sub
 
