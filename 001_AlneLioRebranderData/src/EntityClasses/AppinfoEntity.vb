@@ -418,7 +418,7 @@ Namespace EntityClasses
             Get
                 ' Fixed per type: Appinfo returns 1 and Activation returns 0, so this number tells
                 ' the two apart.
-                Return 1
+                Return CInt(EntityType.AppinfoEntity)
             End Get
         End Property
 

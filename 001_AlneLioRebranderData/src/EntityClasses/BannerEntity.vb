@@ -429,7 +429,7 @@ Namespace EntityClasses
 			Get
 				Return New PrefetchPathElement2(New EntityCollection(EntityFactoryCache2.GetEntityFactory(GetType(SoftwareEntityFactory))), _
 					BannerEntity.Relations.SoftwareEntityUsingSoftware, _
-					CType(2, Integer), CType(3, Integer), CType(0, Integer), Nothing, Nothing, Nothing, Nothing, "Software_", RelationType.ManyToOne)
+					CType(EntityType.BannerEntity, Integer), CType(EntityType.SoftwareEntity, Integer), 0, Nothing, Nothing, Nothing, Nothing, "Software_", RelationType.ManyToOne)
 			End Get
 		End Property
 
@@ -544,7 +544,7 @@ Namespace EntityClasses
 		<Browsable(False), XmlIgnore()> _
 		Public Overrides ReadOnly Property LLBLGenProEntityTypeValue() As Integer
 			Get
-				Return CInt(2)
+				Return CInt(EntityType.BannerEntity)
 			End Get
 		End Property
 #End Region

@@ -715,7 +715,7 @@ Namespace EntityClasses
 		<Browsable(False), System.Xml.Serialization.XmlIgnore> _
 		Public Overrides ReadOnly Property LLBLGenProEntityTypeValue() As Integer
 			Get
-				Return CInt(3)
+				Return CInt(EntityType.SoftwareEntity)
 			End Get
 		End Property
 		
