@@ -233,7 +233,7 @@ Namespace EntityClasses
 		''' <param name="fieldIndex">Field to test </param>
 		''' <returns>true if original value is null, false otherwise</returns>
 		Public Function TestOriginalFieldValueForNull(ByVal fieldIndex As BannerFieldIndex) As Boolean
-			Return CType(Fields(fieldIndex), IEntityFieldCore).IsNull
+			Return Fields(fieldIndex).IsNull
 		End Function
 
 		''' <summary>Tests the current value of the passed BannerFieldIndex field for null. If the field is not the PK, is part of a unique constraint intersected with PK if the 'unique value' parameter is set to true, it will throw an exception.</summary>

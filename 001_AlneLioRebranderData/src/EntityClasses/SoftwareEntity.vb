@@ -168,7 +168,7 @@ Namespace EntityClasses
 					Case "Banner"
 						' Names other than "Banner" are ignored; the signal flag is passed through
 						' unchanged.
-						MyBase.PerformRelatedEntityRemoval(CType(Me.Banner, IEntityCollection2), relatedEntity, signalRelatedEntityManyToOne)
+						MyBase.PerformRelatedEntityRemoval(Me.Banner, relatedEntity, signalRelatedEntityManyToOne)
 						Me.OnRelatedEntityUnset(relatedEntity, fieldName)
 				End Select
 		End Sub

@@ -34,7 +34,7 @@ Namespace HelperClasses
 			' and Nullable(Of T) all fall through and return Nothing.
 			Select Case Type.GetTypeCode(defaultValueType)
 				Case TypeCode.Boolean
-					toReturn = CType(False, Boolean)
+					toReturn = False
 				Case TypeCode.Byte
 					toReturn = CType(0, Byte)
 				Case TypeCode.DateTime
@@ -46,7 +46,7 @@ Namespace HelperClasses
 				Case TypeCode.Int16
 					toReturn = CType(0, Int16)
 				Case TypeCode.Int32
-					toReturn = CType(0, Int32)
+					toReturn = 0
 				Case TypeCode.Int64
 					toReturn = CType(0, Int64)
 				Case TypeCode.Object
