@@ -88,7 +88,6 @@ Namespace EntityClasses
         ''' <summary>Performs a desync-setup of a FK field change.</summary>
         ''' <param name="fieldIndex">The fieldindex of the field for which the FK field has changed.</param>
         Protected Overrides Sub PerformDesyncSetupFKFieldChange(ByVal fieldIndex As Integer)
-            Dim fieldID As AppinfoFieldIndex = CType(fieldIndex, AppinfoFieldIndex)
             MyBase.PerformDesyncSetupFKFieldChange(fieldIndex)
         End Sub
 
@@ -166,10 +165,6 @@ Namespace EntityClasses
         ''' <param name="info">the info object to add the object data to</param>
         ''' <param name="context">the context for the serialization action</param>
         Public Overrides Sub GetObjectData(ByVal info As System.Runtime.Serialization.SerializationInfo, ByVal context As System.Runtime.Serialization.StreamingContext)
-            If SerializationHelper.Optimization <> SerializationOptimization.Fast Then
-                Dim toReturn As IEntityCollection2 = Nothing
-                Dim toAdd As IEntity2 = Nothing
-            End If
             ' The base call runs for every optimization setting, so all serialized state passes
             ' through it.
             MyBase.GetObjectData(info, context)
@@ -214,8 +209,7 @@ Namespace EntityClasses
         Protected Overrides Function CreateEntityFactory() As IEntityFactory2
             ' Taken from the shared factory cache, so every instance of this type gets the same
             ' factory object.
-            Dim toReturn As IEntityFactory2 = SD.LLBLGen.Pro.ORMSupportClasses.EntityFactoryCache2.GetEntityFactory(GetType(FactoryClasses.AppinfoEntityFactory))
-            Return toReturn
+            Return SD.LLBLGen.Pro.ORMSupportClasses.EntityFactoryCache2.GetEntityFactory(GetType(FactoryClasses.AppinfoEntityFactory))
         End Function
 
 
@@ -253,7 +247,6 @@ Namespace EntityClasses
         ''' <param name="requiredQueue">The queue of booleans indicating whether the corresponding collection is required or not.</param>
         Protected Overrides Sub CreateMemberEntityCollectionsQueue(ByVal collectionsQueue As Queue(Of IEntityCollection2), ByVal requiredQueue As Queue(Of Boolean))
             MyBase.CreateMemberEntityCollectionsQueue(collectionsQueue, requiredQueue)
-            Dim toReturn As IEntityCollection2 = Nothing
         End Sub
 
 

@@ -215,7 +215,6 @@ Namespace EntityClasses
 				Dim toSerialize As IEntity2
 
 				toSerialize = Nothing
-				toSerialize = Nothing
 				' A banner marked for deletion is written without its product. The key is still
 				' added below, as Nothing.
 				If MarkedForDeletion Then

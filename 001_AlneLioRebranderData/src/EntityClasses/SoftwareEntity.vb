@@ -111,7 +111,6 @@ Namespace EntityClasses
 		''' <summary>Performs the desync setup when a fk field is changed. For every related entity triggered by a FK, it will set the fk fields.</summary>
 		''' <param name="fieldIndex">The fieldindex.</param>
 		Protected Overrides Sub PerformDesyncSetupFKFieldChange(ByVal fieldIndex As Integer)
-			Dim fieldIndexEnum As SoftwareFieldIndex = CType(fieldIndex, SoftwareFieldIndex)
 			MyBase.PerformDesyncSetupFKFieldChange(fieldIndex)
 		End Sub 
 
@@ -205,14 +204,10 @@ Namespace EntityClasses
 		''' <param name="context">Serialization context of .NET.</param>
 		Public Overrides Sub GetObjectData(ByVal info As SerializationInfo, ByVal context As StreamingContext)
 			If SerializationHelper.Optimization <> SerializationOptimization.Fast Then
-				Dim entity As IEntity2
 				Dim collection As IEntityCollection2 = Nothing
 				
 				' __LLBLGENPRO_USER_CODE_REGION_START GetObjectInfo
 				' __LLBLGENPRO_USER_CODE_REGION_END
-				
-				entity = Nothing
-				collection = Nothing
 				
 				' An empty collection, or any collection on an entity marked for deletion, is
 				' written as Nothing, so no banners travel with the data.

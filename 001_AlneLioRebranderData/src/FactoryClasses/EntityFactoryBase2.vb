@@ -132,8 +132,7 @@ Namespace FactoryClasses
 		''' Creates a new entity of type 'AppinfoEntity'
 		''' </summary>
 		Public Overrides Function Create() As IEntity2
-			Dim toReturn As IEntity2 = New AppinfoEntity()
-			Return toReturn			
+			Return New AppinfoEntity()
 		End Function
 
 		''' <summary>
@@ -141,8 +140,7 @@ Namespace FactoryClasses
 		''' </summary>
 		''' <param name="fields">the fieldcollection to associate with the new entity. </param>
 		Public Overrides Function Create(ByVal fields As IEntityFields2) As IEntity2
-			Dim toReturn As IEntity2 = New AppinfoEntity(fields)
-			Return toReturn			
+			Return New AppinfoEntity(fields)
 		End Function
 	End Class
 	''' <summary>
@@ -160,8 +158,7 @@ Namespace FactoryClasses
 		''' Creates a new entity of type 'BannerEntity'
 		''' </summary>
 		Public Overrides Function Create() As IEntity2
-			Dim toReturn As IEntity2 = New BannerEntity()
-			Return toReturn			
+			Return New BannerEntity()
 		End Function
 
 		''' <summary>
@@ -169,8 +166,7 @@ Namespace FactoryClasses
 		''' </summary>
 		''' <param name="fields">the fieldcollection to associate with the new entity. </param>
 		Public Overrides Function Create(ByVal fields As IEntityFields2) As IEntity2
-			Dim toReturn As IEntity2 = New BannerEntity(fields)
-			Return toReturn			
+			Return New BannerEntity(fields)
 		End Function
 	End Class
 	''' <summary>
@@ -190,8 +186,7 @@ Namespace FactoryClasses
 		Public Overrides Function Create() As IEntity2
 			' Uses the parameterless constructor, so each new SoftwareEntity gets a fresh GUID key
 			' and the "False" flags.
-			Dim toReturn As IEntity2 = New SoftwareEntity()
-			Return toReturn			
+			Return New SoftwareEntity()
 		End Function
 
 		''' <summary>
@@ -201,8 +196,7 @@ Namespace FactoryClasses
 		Public Overrides Function Create(ByVal fields As IEntityFields2) As IEntity2
 			' The passed fields receive the GUID and flag defaults only if they are in the New
 			' state; otherwise they keep their values.
-			Dim toReturn As IEntity2 = New SoftwareEntity(fields)
-			Return toReturn			
+			Return New SoftwareEntity(fields)
 		End Function
 	End Class
 	''' <summary>
