@@ -286,10 +286,10 @@ Namespace DatabaseSpecific
 							' FieldCore can be Nothing for a set predicate, so it is mapped only
 							' when present. The set field, filter, relations, sorter and group-by
 							' are processed every time.
-							If Not (toWorkWith.PersistenceInfoField IsNot Nothing) AndAlso toWorkWith.FieldCore IsNot Nothing Then
+							If toWorkWith.PersistenceInfoField Is Nothing AndAlso toWorkWith.FieldCore IsNot Nothing Then
 								toWorkWith.PersistenceInfoField = GetFieldPersistenceInfo(DirectCast(toWorkWith.FieldCore, IEntityField2))
 							End If
-							If Not (toWorkWith.PersistenceInfoSetField IsNot Nothing) Then
+							If toWorkWith.PersistenceInfoSetField Is Nothing Then
 								toWorkWith.PersistenceInfoSetField = GetFieldPersistenceInfo(DirectCast(toWorkWith.SetFieldCore, IEntityField2))
 							End If
 							Me.InsertPersistenceInfoObjects(toWorkWith.SetFilterAsPredicateExpression)
