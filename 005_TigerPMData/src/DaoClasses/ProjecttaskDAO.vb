@@ -154,10 +154,9 @@ Namespace DaoClasses
 			' on it without a null check.
 			filtersToUse = New PredicateExpression()
 			If projectInstance IsNot Nothing Then
-				' The field is chosen by position in the ProjecttaskEntity field list, so
-				' reordering those fields silently changes what is compared. The CType throws
+				' The task's Projectid field is compared with the project's key. The CType throws
 				' InvalidCastException if projectInstance is not a ProjectEntity.
-				filtersToUse.Add(New FieldCompareValuePredicate(fieldsToReturn(7), ComparisonOperator.Equal, CType(projectInstance, ProjectEntity).Projectid))
+				filtersToUse.Add(New FieldCompareValuePredicate(fieldsToReturn(CInt(ProjecttaskFieldIndex.Projectid)), ComparisonOperator.Equal, CType(projectInstance, ProjectEntity).Projectid))
 			End If
 
 			Return filtersToUse

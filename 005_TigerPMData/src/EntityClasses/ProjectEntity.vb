@@ -577,9 +577,9 @@ Namespace EntityClasses
 	
 				OnFetch()
 				Dim dao As IDao = Me.CreateDAOInstance()
-				' Field index 0 must be the Projectid primary key. The key is written past the
-				' normal property setter so the DAO can build its WHERE clause from it.
-				CType(Me.Fields(0), IEntityFieldCore).ForcedCurrentValueWrite(projectid)
+				' The key is written into the Projectid field past the normal property setter so
+				' the DAO can build its WHERE clause from it.
+				CType(Me.Fields(CInt(ProjectFieldIndex.Projectid)), IEntityFieldCore).ForcedCurrentValueWrite(projectid)
 				dao.FetchExisting(Me, Me.Transaction, prefetchPathToUse, contextToUse, excludedIncludedFields)
 				
 				' Returns True only if the DAO left the fields in the Fetched state. A missing row
@@ -621,7 +621,7 @@ Namespace EntityClasses
 				' Every access builds a new prefetch element with its own empty collection. The
 				' name "Projecttask" must match MemberNames.Projecttask and the case in
 				' SetRelatedEntityProperty.
-				Return New PrefetchPathElement(New ProjecttaskCollection(), Relations.ProjecttaskEntityUsingProjectid, 0, 1, 0, Nothing, Nothing, Nothing, "Projecttask", RelationType.OneToMany)
+				Return New PrefetchPathElement(New ProjecttaskCollection(), Relations.ProjecttaskEntityUsingProjectid, CInt(EntityType.ProjectEntity), CInt(EntityType.ProjecttaskEntity), 0, Nothing, Nothing, Nothing, "Projecttask", RelationType.OneToMany)
 			End Get
 		End Property
 		
@@ -784,7 +784,7 @@ Namespace EntityClasses
 		<Browsable(False), XmlIgnore()> _
 		Public Overrides ReadOnly Property LLBLGenProEntityTypeValue() As Integer
 			Get
-				Return 0
+				Return CInt(EntityType.ProjectEntity)
 			End Get
 		End Property
 		#End Region

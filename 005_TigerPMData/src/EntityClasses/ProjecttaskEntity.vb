@@ -532,9 +532,9 @@ Namespace EntityClasses
 			Try
 				OnFetch()
 				Dim dao As IDao = CreateDAOInstance()
-				' The key goes into field 0, so Projecttaskid must stay the first field of this
-				' entity.
-				Me.Fields.Item(0).ForcedCurrentValueWrite(projecttaskid)
+				' The key goes into the Projecttaskid field, from which the DAO builds its WHERE
+				' clause.
+				Me.Fields.Item(CInt(ProjecttaskFieldIndex.Projecttaskid)).ForcedCurrentValueWrite(projecttaskid)
 				dao.FetchExisting(Me, Me.Transaction, prefetchPathToUse, contextToUse, excludedIncludedFields)
 				' True only when the DAO left the fields in the Fetched state; a missing row gives
 				' False.
