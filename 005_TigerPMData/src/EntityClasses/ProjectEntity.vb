@@ -328,7 +328,7 @@ Namespace EntityClasses
 		Public Function TestOriginalFieldValueForNull(ByVal fieldIndex As ProjectFieldIndex) As Boolean
 			' Reads the IsNull flag kept on the field object, while the method below checks the
 			' field's current value.
-			Return CType(Me.Fields(CType(fieldIndex, Integer)), IEntityFieldCore).IsNull
+			Return Me.Fields(CType(fieldIndex, Integer)).IsNull
 		End Function
 
 		''' <summary>Determines whether the current value of the field with the given field index is null</summary>
@@ -552,7 +552,7 @@ Namespace EntityClasses
 		''' <summary>Initializes the class members</summary>
 		Private Sub InitClassMembers()
 			' produce an empty collection object for all 1:n related entities, so if lazy loading is used, the set variables are available
-			_projecttask = New ProjecttaskCollection(DirectCast(New ProjecttaskEntityFactory(), IEntityFactory))
+			_projecttask = New ProjecttaskCollection(New ProjecttaskEntityFactory())
 			' Links the collection to this project, and "Project" is the name of the field on each
 			' task that points back here.
 			_projecttask.SetContainingEntityInfo(Me, "Project")	
@@ -579,7 +579,7 @@ Namespace EntityClasses
 				Dim dao As IDao = Me.CreateDAOInstance()
 				' The key is written into the Projectid field past the normal property setter so
 				' the DAO can build its WHERE clause from it.
-				CType(Me.Fields(CInt(ProjectFieldIndex.Projectid)), IEntityFieldCore).ForcedCurrentValueWrite(projectid)
+				Me.Fields(CInt(ProjectFieldIndex.Projectid)).ForcedCurrentValueWrite(projectid)
 				dao.FetchExisting(Me, Me.Transaction, prefetchPathToUse, contextToUse, excludedIncludedFields)
 				
 				' Returns True only if the DAO left the fields in the Fetched state. A missing row

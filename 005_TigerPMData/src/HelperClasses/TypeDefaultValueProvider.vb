@@ -35,13 +35,13 @@ Public Class TypeDefaultValue
 			Case TypeCode.DateTime
 				toReturn = System.DateTime.MinValue
 			Case TypeCode.Decimal
-				toReturn = CType(0.0D, Decimal)
+				toReturn = 0.0D
 			Case TypeCode.Double
 				toReturn = CType(0, Double)
 			Case TypeCode.Int16
 				toReturn = CType(0, Int16)
 			Case TypeCode.Int32
-				toReturn = CType(0, Int32)
+				toReturn = 0
 			Case TypeCode.Int64
 				toReturn = CType(0, Int64)
 			Case TypeCode.Object
