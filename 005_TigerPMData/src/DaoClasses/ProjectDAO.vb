@@ -43,7 +43,6 @@ Namespace DaoClasses
 		''' <remarks>DB Should support selects with paging for this overload to work</remarks>
 		''' <remarks>It will apply the filter in selectFilter to produce a resultset wherein all rows match the filter.</remarks>
 		Public Overridable Function GetMultiAsDataTable(ByVal maxNumberOfItemsToReturn As Long, ByVal sortClauses as SD.LLBLGen.Pro.ORMSupportClasses.ISortExpression, ByVal selectFilter as SD.LLBLGen.Pro.ORMSupportClasses.IPredicate, ByVal relations as SD.LLBLGen.Pro.ORMSupportClasses.IRelationCollection, ByVal pageNumber As Integer, ByVal pageSize As Integer) As DataTable
-			Dim fields As SD.LLBLGen.Pro.ORMSupportClasses.IEntityFields = TigerPM.Data.FactoryClasses.EntityFieldsFactory.CreateEntityFieldsObject(TigerPM.Data.EntityType.ProjectEntity)
 			' Page number and page size 0 return all rows without paging, and a row limit of 0
 			' returns every row that matches the filter.
 			return MyBase.PerformGetMultiAsDataTableAction(maxNumberOfItemsToReturn, sortClauses, selectFilter, relations, pageNumber, pageSize)

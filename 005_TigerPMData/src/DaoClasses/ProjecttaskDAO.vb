@@ -85,7 +85,6 @@ Namespace DaoClasses
 		''' <returns>A filled DataTable.</returns>
 		''' <remarks>Uses DaoBase.PerformGetMultiAsDataTableAction() to perform the actual work.</remarks>
 		Public Overridable Overloads Function GetMultiAsDataTable(ByVal maxNumberOfItemsToReturn As Int64, ByVal sortClauses As ISortExpression, ByVal selectFilter As IPredicate, ByVal relations As IRelationCollection, ByVal pageNumber As Integer, ByVal pageSize As Integer) As DataTable
-			Dim fieldsInResultset As IEntityFields = EntityFieldsFactory.CreateEntityFieldsObject(EntityType.ProjecttaskEntity)
 			' All arguments pass through unchanged; the filter and relations come entirely from
 			' the caller.
 			Return MyBase.PerformGetMultiAsDataTableAction(maxNumberOfItemsToReturn, sortClauses, selectFilter, relations, pageNumber, pageSize)

@@ -105,8 +105,6 @@ Namespace EntityClasses
 		''' <param name="fieldIndex">Index of the field which was changed.</param>
 		''' <remarks>Always call the base function from an override unless you want to change the desync behavior of base implementations.</remarks>
 		Protected Overrides Sub PerformDesyncSetupFKFieldChange(ByVal fieldIndex As Integer)
-			Dim fieldIndexEnum As ProjectFieldIndex = CType(fieldIndex, ProjectFieldIndex)
-
 			MyBase.PerformDesyncSetupFKFieldChange(fieldIndex)
 		End Sub
 		''' <summary>Will be called when Readxml() is called. Used to perform fixups for fields which are related to FK fields so the data will be read correctly.</summary>
@@ -204,15 +202,13 @@ Namespace EntityClasses
 		Public Overrides Function GetDependingRelatedEntities() As List(Of IEntity)
 			' This entity has no related entities that must be saved after it, so the list is
 			' always empty.
-			Dim toReturn As List(Of IEntity) = New List(Of IEntity)()
-			Return toReturn
+			Return New List(Of IEntity)()
 		End Function
 
 		''' <summary>Gets a list of all entities this entity depends on.</summary>
 		Public Overrides Function GetDependentRelatedEntities() As List(Of IEntity)
 			' This entity depends on no other entity, so the list is always empty.
-			Dim toReturn As List(Of IEntity) = New List(Of IEntity)()
-			Return toReturn
+			Return New List(Of IEntity)()
 		End Function
 
 		''' <summary>Gets an of arraylist of all EntityCollections this entity has a relation to.</summary>

@@ -190,8 +190,7 @@ Namespace EntityClasses
 		''' <remarks>Used when persisting sync with related entities This means that these objects will be saved if this object is saved, due to PK update cascades</remarks>
 		Public Overrides Function GetDependingRelatedEntities() As List(Of IEntity)
 			' Empty because no entity takes its FK from this task's primary key.
-			Dim toReturn As New List(Of IEntity)()
-			Return toReturn
+			Return New List(Of IEntity)()
 		End Function
 
 		''' <summary> Determines what other entities (according to which of their properties) this entity is depending upon; i.e. on which other entities it's depending, through which properties. 
@@ -214,8 +213,7 @@ Namespace EntityClasses
 		''' <remarks>Used when persisting with a graph. This method collects addition related data which is lost in the child entities by the deserialization process so it can be saved again. Is only called when Fields/Properties dirty flags are determined (so on save)</remarks>
 		Public Overrides Function GetMemberEntityCollections() As List(Of IEntityCollection)
 			' Empty because this entity has no one-to-many collections.
-			Dim toReturn As New List(Of IEntityCollection)()
-			Return toReturn
+			Return New List(Of IEntityCollection)()
 		End Function
 
 		''' <summary>Retrieves the entity using a constructed prefetch path</summary>

@@ -16,8 +16,7 @@ Namespace FactoryClasses
 		''' <summary>Creates a new, empty ProjectEntity object.</summary>
 		''' <returns>A new, empty ProjectEntity object.</returns>
 		Public Overrides Function Create() As IEntity
-			Dim toReturn As IEntity = New ProjectEntity()
-			Return toReturn
+			Return New ProjectEntity()
 		End Function
 
 		''' <summary>Creates a new ProjectEntity object, using the passed IEntityFields object</summary>

@@ -15,8 +15,7 @@ Namespace FactoryClasses
 		''' <summary>Creates a new, empty ProjecttaskEntity object.</summary>
 		''' <returns>A new, empty ProjecttaskEntity object.</returns>
 		Public Overrides Function Create() As IEntity
-			Dim toReturn As IEntity = New ProjecttaskEntity()
-			Return toReturn
+			Return New ProjecttaskEntity()
 		End Function
 
 		''' <summary>Creates a new ProjecttaskEntity object, using the passed IEntityFields object</summary>
