@@ -90,11 +90,11 @@ Public Class Database
 
             If File.Exists(Path) Then File.Delete(Path)
 
-            Dim ass As Assembly = System.Reflection.Assembly.GetExecutingAssembly
+            Dim executingAssembly As Assembly = System.Reflection.Assembly.GetExecutingAssembly
             ' The resource name must match the embedded script. If it is missing,
             ' GetManifestResourceStream returns Nothing and the StreamReader constructor throws.
             ' The reader and its resource stream are closed on leaving, also on failure.
-            Using s As TextReader = New StreamReader(ass.GetManifestResourceStream("CreateDatabase.sql"))
+            Using scriptReader As TextReader = New StreamReader(executingAssembly.GetManifestResourceStream("CreateDatabase.sql"))
 
                 ' Creates the file at Path with a 4096-byte page size; the last argument allows an
                 ' existing file to be overwritten. RunScript reads the same builder.
@@ -104,7 +104,7 @@ Public Class Database
 
                 ' RunScript reports its own errors and returns False, so a script failure ends here as
                 ' False rather than as an exception.
-                If Not RunScript(s) Then
+                If Not RunScript(scriptReader) Then
                     ClearAllPools()
                     Return False
 
@@ -131,7 +131,7 @@ Public Class Database
     End Sub
 
     Private Shared Function RunScript(ByVal SQL As TextReader) As Boolean
-        Dim s As FbStatement
+        Dim statement As FbStatement
         Dim script As FbScript = New FbScript(SQL.ReadToEnd())
         Try
 
@@ -139,11 +139,11 @@ Public Class Database
             ' script order as one batch.
             script.Parse()
 
-            Using c As New FbConnection(sqlCon.ToString)
-                Dim batch As FbBatchExecution = New FbBatchExecution(c)
+            Using scriptConnection As New FbConnection(sqlCon.ToString)
+                Dim batch As FbBatchExecution = New FbBatchExecution(scriptConnection)
 
-                For Each s In script.Results
-                    batch.Statements.Add(s)
+                For Each statement In script.Results
+                    batch.Statements.Add(statement)
                 Next
 
                 batch.Execute()
@@ -151,13 +151,13 @@ Public Class Database
 
 
             script = Nothing
-            s = Nothing
+            statement = Nothing
 
             Return True
         Catch ex As Exception
             XtraMessageBox.Show(ex.ToString)
             script = Nothing
-            s = Nothing
+            statement = Nothing
             Return False
         End Try
     End Function

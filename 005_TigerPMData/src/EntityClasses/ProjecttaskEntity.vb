@@ -98,8 +98,8 @@ Namespace EntityClasses
 		''' the next Project read lazy-loads the project for the new key.
 		''' </summary>
 		Protected Overrides Sub PerformDesyncSetupFKFieldChange(ByVal fieldIndex As Integer)
-			Dim i As ProjecttaskFieldIndex = CType(fieldIndex, ProjecttaskFieldIndex)
-			Select Case i
+			Dim changedField As ProjecttaskFieldIndex = CType(fieldIndex, ProjecttaskFieldIndex)
+			Select Case changedField
 				Case ProjecttaskFieldIndex.Projectid
 					Me.DesetupSyncProject(True, False)
 					Me._alreadyFetchedProject = false
