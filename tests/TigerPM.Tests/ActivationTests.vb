@@ -20,7 +20,11 @@ Public Class ActivationTests
                                              End If
                                              Return DialogResult.OK
                                          End Function)
+            ' As in the program, the activation worker reports its end to this (the windows') thread.
+            Dim previous As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+            Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
             Check = New Activation().CheckActivationStatus(ModuleEntity.ModuleTypes.TigerPM)
+            Threading.SynchronizationContext.SetSynchronizationContext(previous)
             captions = driver.Captions
             ' Lets the closed windows finish here, as the program's next message loop would, not in the next test.
             For i As Integer = 1 To 10
