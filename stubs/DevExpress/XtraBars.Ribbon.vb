@@ -96,7 +96,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Public ReadOnly Property Pages As New List(Of RibbonPage)
         Public ReadOnly Property RepositoryItems As New List(Of XtraEditors.Repository.RepositoryItem)
         Public ReadOnly Property Toolbar As New RibbonQuickAccessToolbar
-        Public ReadOnly Property Manager As New BarManager
+        Public ReadOnly Property Manager As New BarManager With {.Ribbon = Me}
 
         Public Event SelectedPageChanged(ByVal sender As Object, ByVal e As EventArgs)
 

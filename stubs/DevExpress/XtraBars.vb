@@ -22,6 +22,8 @@ Namespace DevExpress.XtraBars
 
     Public Class BarManager
         Inherits Component
+        ' The ribbon that holds this manager; its form is the one a popup is shown for.
+        Friend Ribbon As Control
     End Class
 
     Public Class ItemClickEventArgs
@@ -255,6 +257,9 @@ Namespace DevExpress.XtraBars
             If dropDown Is Nothing Then
                 dropDown = New ToolStripDropDown
                 dropDown.Items.Add(New ToolStripControlHost(Me) With {.AutoSize = False, .Size = Size})
+                ' Mono's ToolStripControlHost disposes its control from its finalizer, off the windows' thread:
+                ' the drop-down goes with the form it is shown for.
+                AddHandler manager.Ribbon.FindForm().Disposed, Sub() dropDown.Dispose()
             End If
             dropDown.Show(location)
         End Sub

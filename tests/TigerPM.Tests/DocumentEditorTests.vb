@@ -27,6 +27,21 @@ Public Class DocumentEditorTests
         Public Sub Click(ByVal itemName As String)
             RibbonControl.Items.Find(Function(i) i.Name = itemName).PerformClick()
         End Sub
+
+        ''' <summary>Clicks the Font Color group's caption button, as a user opens the colour popup.</summary>
+        Public Function OpenColorPopup() As Control
+            Dim controls As New Queue(Of Control)(RibbonControl.Controls.Cast(Of Control))
+            Do
+                Dim caption As Control = controls.Dequeue()
+                If caption.Text = rbpFontColor.Text AndAlso caption.HasChildren Then
+                    CType(caption.Controls(0), Button).PerformClick()
+                    Return ppcColor
+                End If
+                For Each child As Control In caption.Controls
+                    controls.Enqueue(child)
+                Next
+            Loop
+        End Function
     End Class
 
     Private Shared ReadOnly Folder As String = Path.GetDirectoryName(GetType(DocumentEditorTests).Assembly.Location)
@@ -254,6 +269,15 @@ Public Class DocumentEditorTests
             Doc.Click("itmSpellCheck")
         End Using
         Assert.Equal("wrolds is a long way from wrolds", PlainText().Trim())
+    End Sub
+
+    <Fact>
+    Public Sub ColorPopupIsFreedWithTheEditor()
+        ' Left to Mono's finalizer thread, the popup's swatches crashed the program at its end (issue 32).
+        Dim popup As Control = Doc.OpenColorPopup()
+        Assert.True(popup.Visible)
+        Doc.Close()
+        Assert.True(popup.IsDisposed)
     End Sub
 
 #End Region
